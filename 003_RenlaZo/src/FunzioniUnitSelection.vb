@@ -8,6 +8,7 @@ Module FunzioniUnitSelection
     Public TIPO_DATO_DA_RICERCARE As Definitions.DATA_TYPE = Definitions.DATA_TYPE.NONE
     Public TIPO_DATO_DA_SALVARE As Definitions.DATA_TYPE
 
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function RICAVA_VALORE(ByVal X As String) As Double
         Dim ok As Boolean = False
 

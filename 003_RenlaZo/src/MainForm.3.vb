@@ -460,7 +460,7 @@ Partial Public Class MainForm
         cmdFinsMat.Items.Clear()
 
 
-        Archivio = GetSingleDBConnection(TIPO_DATO_DA_RICERCARE)
+        Archivio = Database.GetSingleDBConnection(TIPO_DATO_DA_RICERCARE)
 
         Call CARICA_DATI("REFRIGERANT")
 

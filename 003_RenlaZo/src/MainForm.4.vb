@@ -632,10 +632,6 @@ Partial Public Class MainForm
         Return resp
     End Function
 
-    '  RENLAZOBrine e RenlaZoVsr
-    Public Declare Function FHCProperties Lib "REcalc" Alias "FHCProperties" (ByVal fluid As Integer, ByVal n As Double, ByVal t As Double, ByRef den As Double, ByRef cp As Double, ByRef lambda As Double, ByRef mu As Double, _
-     ByRef tc As Double, ByRef Pr As Double) As Double
-
     Public Sub GetValuesFromFluid(ByRef fluid As Integer, ByRef fluidSpecification As Double)
         Dim fluidStr As String
         ' The index of the translated cmbType is used on cmbTypeInvisible. This relies on

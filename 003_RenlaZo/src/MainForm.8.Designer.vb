@@ -15,6 +15,9 @@ Partial Class MainForm
     Friend WithEvents panCylatia As System.Windows.Forms.Panel
     Public WithEvents picCylatia As System.Windows.Forms.PictureBox
     Friend WithEvents picMainCylatia As System.Windows.Forms.PictureBox
+    Friend WithEvents panALTENO As System.Windows.Forms.Panel
+    Friend WithEvents picALTENO As System.Windows.Forms.PictureBox
+    Friend WithEvents picMainALTENO As System.Windows.Forms.PictureBox
     Friend WithEvents lblBrivetec3 As System.Windows.Forms.Label
     Friend WithEvents lblBrivetec2 As System.Windows.Forms.Label
     Friend WithEvents lblBrivetec1 As System.Windows.Forms.Label

@@ -673,7 +673,7 @@ Partial Public Class MainForm
 
 
          GetBrineUnitCoilCode()
-         INFO_PERFORMANCES = GetData(TIPO_DATO_DA_RICERCARE, CODICE_BATTERIA, Obsoleti(), cmbTubesMaterial.Text)
+         INFO_PERFORMANCES = CoilFunctions.GetData(TIPO_DATO_DA_RICERCARE, CODICE_BATTERIA, Obsoleti(), cmbTubesMaterial.Text)
          STAMPA("", Nothing, INFO_PERFORMANCES)
       ElseIf TIPO_DATO_DA_RICERCARE = DATA_TYPE.BRINE Then
          If gridUnitBrine.SelectedRows.Count = 0 Then
@@ -765,7 +765,7 @@ Partial Public Class MainForm
 
       ' RICOSTRUZIONE CODICE BATTERIA
 
-      Dim COD2 As String = Left(TIPO_B, 6) & "-"
+      Dim COD2 As String = Strings.Left(TIPO_B, 6) & "-"
 
       Dim POTENZA As String
 
@@ -786,10 +786,10 @@ Partial Public Class MainForm
 
 
       ' Codes starting with "D" take POT_W, and all others take POT_C.
-      If Left(TIPO_B, 1) = "D" Then   '->*20101020
-         CODxxx = COD2 & CONVERTI_STRINGA_000(Math.Round(MyRecord_TMP("POT_W"), 0)) & POTENZA & Right(TIPO_B, 2)     ' RICOSTRUZIONE CODICE BATTERIA
+      If Strings.Left(TIPO_B, 1) = "D" Then   '->*20101020
+         CODxxx = COD2 & CONVERTI_STRINGA_000(Math.Round(MyRecord_TMP("POT_W"), 0)) & POTENZA & Strings.Right(TIPO_B, 2)     ' RICOSTRUZIONE CODICE BATTERIA
       Else
-         CODxxx = COD2 & CONVERTI_STRINGA_000(Math.Round(MyRecord_TMP("POT_C"), 0)) & POTENZA & Right(TIPO_B, 2)     ' RICOSTRUZIONE CODICE BATTERIA
+         CODxxx = COD2 & CONVERTI_STRINGA_000(Math.Round(MyRecord_TMP("POT_C"), 0)) & POTENZA & Strings.Right(TIPO_B, 2)     ' RICOSTRUZIONE CODICE BATTERIA
       End If
 
 

@@ -416,7 +416,7 @@ Partial Public Class MainForm
 
         Dim showMainBrivetec = GlobalVars.regCtl.RenlaZoPers.StartsWith("brivetec")
 
-        picMainArtika.Visible = showMainBrivetec
+        picMainCalmelix.Visible = showMainBrivetec
         panBrivetec.Visible = showMainBrivetec
 
         Dim showMain4d = GlobalVars.regCtl.RenlaZoPers.ToLower.StartsWith("4d")
@@ -428,8 +428,8 @@ Partial Public Class MainForm
         panALTENO.Visible = showALTENO
 
         Dim show5R = GlobalVars.regCtl.RenlaZoPers.StartsWith("telvavik")
-        picMainTelvavikie.Visible = show5R
-        panTelvavikie.Visible = show5R
+        picMainCylatia.Visible = show5R
+        panCylatia.Visible = show5R
 
         ' Only the first matching licensee in this chain is brought to front.
         If ShowMainBelnotor Then
@@ -449,7 +449,7 @@ Partial Public Class MainForm
             panALTENO.BringToFront()
             picALTENO.BringToFront()
         ElseIf show5R Then
-            panTelvavikie.BringToFront()
+            panCylatia.BringToFront()
         End If
 
         ' The generic logo shows only when no licensee prefix matches.
@@ -494,12 +494,12 @@ Partial Public Class MainForm
         CenterCtl(lblRequestCode, pnlMain)
 
         CenterCtl(picMain, pnlMain)
-        CenterCtl(picMainArtika, pnlMain)
+        CenterCtl(picMainCalmelix, pnlMain)
         CenterCtl(picMain4D, pnlMain)
         CenterCtl(picMainALTENO, pnlMain)
         CenterCtl(picMainBelnotor, pnlMain)
         CenterCtl(picMainTeldedex, pnlMain)
-        CenterCtl(picMainTelvavikie, pnlMain)
+        CenterCtl(picMainCylatia, pnlMain)
 
         'sposto tutti i pan all'interno del container pricipale
         CenterCtl(pnlMain, Me)

@@ -52,7 +52,7 @@ Partial Public Class MainForm
     Const aluPaintPriceFixed As Double = 30
     Const aluPaintPriceCoeff As Double = 1.2
 
-    Private limitNrOfResults As Integer
+    Private limitNrOfResults As Integer = 100
 
     ''' <summary>
     ''' Uses the default string comparer, which is ordinal and case-sensitive, so keys differing
@@ -89,7 +89,7 @@ Partial Public Class MainForm
     Dim _UMIDITA2IN As Double
     Dim _UMIDITA2OUT As Double
 
-    Dim tolerance As Double
+    Dim tolerance As Double = 0.9
     Dim CERCA As Boolean
 
     ''' <summary>

@@ -23,6 +23,13 @@ Partial Public Class MainForm
 
     Public Shared printingCoil As Coil = Nothing
 
+    Public Enum OBSOLETI_MODE
+        ALL
+        ACTUAL
+        OBSOLETE
+        NONE
+    End Enum
+
     ''' <summary>
     ''' Unlike Obsoleti, this ignores the checkboxes and CSVMode.
     ''' </summary>

@@ -13,11 +13,11 @@ Public Module PrintFunctions
     ''' IDENTITY_H with embedding lets these fonts render any Unicode characters in the selection
     ''' texts.
     ''' </summary>
-    Private font1 As Font = FontFactory.GetFont(way + "\arial.ttf", BaseFont.IDENTITY_H, True, 18, iTextSharp.text.Font.BOLD, iTextSharp.text.Color.BLACK)
-    Private font2 As Font = FontFactory.GetFont(way + "\ariblk.ttf", BaseFont.IDENTITY_H, True, 8.25, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK)
-    Private font3 As Font = FontFactory.GetFont(way + "\ariblk.ttf", BaseFont.IDENTITY_H, True, 9.75, iTextSharp.text.Font.BOLD, iTextSharp.text.Color.BLACK)
-    Private font4 As Font = FontFactory.GetFont(way + "\arial.ttf", BaseFont.IDENTITY_H, True, 9.75, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK)
-    Private font5 As Font = FontFactory.GetFont(way + "\arial.ttf", BaseFont.IDENTITY_H, True, 7.25, iTextSharp.text.Font.NORMAL, iTextSharp.text.Color.BLACK)
+    Private font1 As Font = FontFactory.GetFont(way + "\arial.ttf", BaseFont.IDENTITY_H, True, 18, iTextSharp.text.Font.BOLD, iTextSharp.text.BaseColor.BLACK)
+    Private font2 As Font = FontFactory.GetFont(way + "\ariblk.ttf", BaseFont.IDENTITY_H, True, 8.25, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
+    Private font3 As Font = FontFactory.GetFont(way + "\ariblk.ttf", BaseFont.IDENTITY_H, True, 9.75, iTextSharp.text.Font.BOLD, iTextSharp.text.BaseColor.BLACK)
+    Private font4 As Font = FontFactory.GetFont(way + "\arial.ttf", BaseFont.IDENTITY_H, True, 9.75, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
+    Private font5 As Font = FontFactory.GetFont(way + "\arial.ttf", BaseFont.IDENTITY_H, True, 7.25, iTextSharp.text.Font.NORMAL, iTextSharp.text.BaseColor.BLACK)
 
     ''' <summary>
     ''' This is the first baseline below the header rule that PrintHeader draws at 735. PDF y counts
