@@ -8,6 +8,13 @@ Partial Public Class MainForm
         ConfMaterials1.Prepare()
     End Sub
 
+    Private Sub picConfProduct_Click(sender As Object, e As EventArgs) Handles picConfProduct.Click
+        ConfProductsColdRoom1.Visible = True
+        ' The dimension panel is hidden so the products panel is shown alone, then prepared.
+        pnlDimProduct.Visible = False
+        ConfProductsColdRoom1.Prepare()
+    End Sub
+
     Private Sub TranslateMe()
         TranslateForm(Me, False)
         ConfMaterials1.TranslateMe()
@@ -322,6 +329,189 @@ Partial Public Class MainForm
         InvisibleAllPanels(True)
     End Sub
 
+    Private Sub lblHomeUnit_Click(sender As Object, e As EventArgs) Handles lblHomeUnit.Click
+        ' The inputs are stored under the type being left, and no type stays active, so picking
+        ' the same family again from home loads it instead of exiting early.
+        SetValuesDictionary(TIPO_DATO_DA_RICERCARE, Me.Controls)
+        TIPO_DATO_DA_RICERCARE = DATA_TYPE.NONE
+        InvisibleAllPanels(True)
+    End Sub
+
+    Private Sub picDim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picDim.Click, lblDim.Click, PictureBox2.Click
+        ShowWait()
+        ' As at a family change, the inputs are stored under the type being left. The cold room is
+        ' no product family, so the family pictures load theirs again from here.
+        SetValuesDictionary(TIPO_DATO_DA_RICERCARE, Me.Controls)
+        TIPO_DATO_DA_RICERCARE = DATA_TYPE.NONE
+        InvisibleAllPanels(False)
+        lblHeaderTitle.Text = Translate(lblDim.Tag.ToString, countryLang)
+        lblHeaderTitle.Tag = lblDim.Tag
+
+        ' Database and user entries are read again each time, so products and materials saved in
+        ' their panels are listed on return.
+        ColdRoomProductsDict = ColdRoomProduct.GetAllProducts()
+        ColdRoomMaterialsDict = ColdRoomMaterial.GetAllMaterials()
+        cmbDimProduct.Items.Clear()
+        For Each product As String In ColdRoomProductsDict.Keys
+            cmbDimProduct.Items.Add(product)
+        Next
+        cmbMaterials.Items.Clear()
+        For Each material As String In ColdRoomMaterialsDict.Keys
+            cmbMaterials.Items.Add(material)
+        Next
+
+        pnlDimProduct.Visible = True
+        HideWait()
+    End Sub
+
+    Private Sub cmbDimProduct_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbDimProduct.SelectedIndexChanged
+        ' The list holds the dictionary keys, so the picked entry names its product. Clearing the
+        ' list leaves no selection and the fields as they were.
+        Try
+            If cmbDimProduct.SelectedIndex < 0 Then Exit Sub
+            Dim cp As ColdRoomProduct = ColdRoomProductsDict.Item(cmbDimProduct.SelectedItem.ToString)
+            txtDimTFreeze.Text = CStr(cp.TFreeze)
+            txtDimSpecificHeatUp.Text = CStr(cp.SpecificHeatUp)
+            txtDimSpecificHeatEqual.Text = CStr(cp.SpecificHeatEqual)
+            txtDimSpecificHeatDown.Text = CStr(cp.SpecificHeatDown)
+            txtDimHeatRespiration.Text = CStr(cp.HeatRespiration)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub cmbMaterials_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbMaterials.SelectedIndexChanged
+        Try
+            If cmbMaterials.SelectedIndex < 0 Then Exit Sub
+            Dim cmat As ColdRoomMaterial = ColdRoomMaterialsDict.Item(cmbMaterials.SelectedItem.ToString)
+            txtDimIsolationDispersion.Text = CStr(cmat.Dispersion)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub txtDim_Enter(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Handles txtDimWeight.Enter, _
+    txtDimTStart.Enter, _
+    txtDimHStart.Enter, _
+    txtDimTFinal.Enter, _
+    txtDimHFinal.Enter, _
+    txtDimTimeCooling.Enter, _
+    txtDimPeople.Enter, _
+    txtDimCovenant.Enter, _
+    txtDimRoomT.Enter, _
+    txtDimLength.Enter, _
+    txtDimWidth.Enter, _
+    txtDimHeight.Enter, _
+    txtDimIsolationThickness.Enter, _
+    txtDimIsolationDispersion.Enter, _
+    txtDimLighting.Enter, _
+    txtDimSpacePeople.Enter, _
+    txtDimTExt.Enter
+        Try
+            CType(sender, TextBox).SelectAll()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub txtDimRoom_TextChanged(sender As Object, e As EventArgs) Handles txtDimLength.TextChanged, txtDimWidth.TextChanged, txtDimHeight.TextChanged, txtDimPeople.TextChanged
+        ' The room volume and surfaces and the people loss of a shown result no longer match the
+        ' inputs, so the result and its print view are dropped.
+        dimResult.RemovePrint()
+        dimResult.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Every cold-room input must convert with CDbl in the current culture, as the product and
+    ''' material panels check theirs. The first field that does not is reported and focused.
+    ''' </summary>
+    Private Function CheckDimInput() As Boolean
+        Dim fields() As TextBox = {txtDimTFreeze, txtDimSpecificHeatUp, txtDimSpecificHeatEqual, txtDimSpecificHeatDown, txtDimHeatRespiration, txtDimWeight, _
+                                   txtDimTStart, txtDimHStart, txtDimTFinal, txtDimHFinal, txtDimTimeCooling, txtDimRoomT, txtDimLength, txtDimWidth, txtDimHeight, _
+                                   txtDimIsolationThickness, txtDimIsolationDispersion, txtDimLighting, txtDimPeople, txtDimSpacePeople, txtDimCovenant, txtDimTExt}
+        Dim captions() As Label = {lblDimTFreeze, lblDimSpecificHeatUp, lblDimSpecificHeatEqual, lblDimSpecificHeatDown, lblDimHeatRespiration, lblDimWeight, _
+                                   lblDimTStart, lblDimHStart, lblDimTFinal, lblDimHFinal, lblDimTimeCooling, lbDimRoomT, lblDimLength, lblDimWidth, lblDimHeight, _
+                                   lblDimIsolationThickness, lblDimIsolationDispersion, lblDimLighting, lblDimPeople, lblDimSpacePeople, lblDimCovenant, lblDimTExt}
+        For i As Integer = 0 To fields.Length - 1
+            Try
+                Dim dbl As Double = CDbl(fields(i).Text)
+            Catch ex As Exception
+                MessageBox.Show("Invalid value for " & captions(i).Text)
+                fields(i).Focus()
+                Return False
+            End Try
+        Next
+        Return True
+    End Function
+
+    Private Sub picDimTest_Click(sender As Object, e As EventArgs) Handles picDimTest.Click
+        ' Tests the inputs without starting the calculation.
+        If CheckDimInput() Then MessageBox.Show(Translate("Ok", countryLang))
+    End Sub
+
+    Private Sub picDimGo_Click(sender As Object, e As EventArgs) Handles picDimGo.Click
+        If Not CheckDimInput() Then Exit Sub
+
+        Dim TFrost As Double = CDbl(txtDimTFreeze.Text)
+        Dim TGreater As Double = CDbl(txtDimSpecificHeatUp.Text)
+        Dim TEqual As Double = CDbl(txtDimSpecificHeatEqual.Text)
+        Dim TSmaller As Double = CDbl(txtDimSpecificHeatDown.Text)
+        Dim HeatRespiration As Double = CDbl(txtDimHeatRespiration.Text)
+        Dim Weight As Double = CDbl(txtDimWeight.Text)
+        Dim TStart As Double = CDbl(txtDimTStart.Text)
+        Dim HStart As Double = CDbl(txtDimHStart.Text)
+        Dim TFinish As Double = CDbl(txtDimTFinal.Text)
+        Dim HFinish As Double = CDbl(txtDimHFinal.Text)
+        Dim TimeCooling As Double = CDbl(txtDimTimeCooling.Text)
+        Dim TCell As Double = CDbl(txtDimRoomT.Text)
+        Dim LengthCell As Double = CDbl(txtDimLength.Text)
+        Dim WidthCell As Double = CDbl(txtDimWidth.Text)
+        Dim HeightCell As Double = CDbl(txtDimHeight.Text)
+        Dim TicknessIsolation As Double = CDbl(txtDimIsolationThickness.Text)
+        Dim PhysicalDissipation As Double = CDbl(txtDimIsolationDispersion.Text)
+        Dim Lighting As Double = CDbl(txtDimLighting.Text)
+        Dim People As Double = CDbl(txtDimPeople.Text)
+        Dim SurfaceForPeople As Double = CDbl(txtDimSpacePeople.Text)
+        Dim DissipationForPeople As Double = CDbl(txtDimCovenant.Text)
+        Dim TOut As Double = CDbl(txtDimTExt.Text)
+
+        ' The library writes each output through its ByRef argument, here the fields of res.
+        Dim res As CELLWORK_RESULT
+        CellWork(TFrost, TGreater, TEqual, TSmaller, HeatRespiration, Weight, TStart, HStart, TFinish, HFinish, TimeCooling, _
+                 TCell, LengthCell, WidthCell, HeightCell, TicknessIsolation, PhysicalDissipation, Lighting, People, SurfaceForPeople, DissipationForPeople, TOut, _
+                 res.DeltaT, res.EnergyCoolFromUp, res.EnergyFrost, res.EnergyCoolFromDown, res.EnergyTotal, res.PowerCool, res.EnergyHeatRespiration, _
+                 res.CellVolume, res.CellBaseDim, res.CellInternalDim, res.LoadingDensity, res.WallsLoss, res.LightLoss, res.PeopleLoss, res.TotalPower)
+
+        dimResult.SetValues(cmbDimProduct.Text, TFrost, TGreater, TEqual, TSmaller, HeatRespiration, Weight, TStart, HStart, TFinish, HFinish, TimeCooling, _
+                            TCell, LengthCell, WidthCell, HeightCell, TicknessIsolation, PhysicalDissipation, Lighting, People, SurfaceForPeople, DissipationForPeople, TOut, _
+                            res.DeltaT, res.EnergyCoolFromUp, res.EnergyFrost, res.EnergyCoolFromDown, res.EnergyTotal, res.PowerCool, res.EnergyHeatRespiration, _
+                            res.CellVolume, res.CellBaseDim, res.CellInternalDim, res.LoadingDensity, res.WallsLoss, res.LightLoss, res.PeopleLoss, res.TotalPower, countryLang)
+
+        ' The result's cancel removes it from the form and shows the inputs again, so it is added
+        ' back here each time.
+        pnlDimProduct.Visible = False
+        Me.Controls.Add(dimResult)
+        dimResult.Visible = True
+        dimResult.BringToFront()
+    End Sub
+
+    Private Sub picOkLang_Click(sender As Object, e As EventArgs) Handles picOkLang.Click
+        Dim RecordVALUE As OleDb.OleDbCommand
+
+        countryLang = cmbPaese.Text
+        printLang = cmbLinguaStampa.Text
+        ' A wait time that is not a whole number keeps the previous one.
+        Dim wait As Integer
+        If Integer.TryParse(txtWait.Text, wait) Then TimeoutMS = wait
+
+        ' Stored where SelectLanguages reads them at the next start.
+        RecordVALUE = New OleDb.OleDbCommand("UPDATE Configurazione SET Lingua=?, Stampa=?", ConfDBConnection)
+        RecordVALUE.Parameters.AddWithValue("@Lingua", countryLang)
+        RecordVALUE.Parameters.AddWithValue("@Stampa", printLang)
+        RecordVALUE.ExecuteNonQuery()
+
+        TranslateMe()
+        InvisibleAllPanels(True)
+    End Sub
+
     Private Sub cmbDryCondenser_Supply_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbDryCondenser_Supply.SelectedIndexChanged
         ' The remote list is refreshed before the grid rows are cleared.
         AGGIORNA_LISTA_REMOTI()
@@ -424,11 +614,30 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub TxtInput_TextChanged(eventSender As Object, eventArgs As EventArgs) Handles txtTempAirIn.TextChanged, txtRange.TextChanged, Text1.TextChanged, txtASL.TextChanged, txtTempOut.TextChanged, txtFlow.TextChanged, txtPressureDropMax.TextChanged, txtPressureDropMin.TextChanged
+    Private Sub TxtInput_TextChanged(eventSender As Object, eventArgs As EventArgs) Handles txtTempAirIn.TextChanged, txtRange.TextChanged, Text1.TextChanged, txtASL.TextChanged, txtTempOut.TextChanged, txtFlow.TextChanged, txtPressureDropMax.TextChanged, txtPressureDropMin.TextChanged, cmbTempIn.TextChanged
         Clean()
     End Sub
 
     Private Sub cmbInput_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmdFinsMat.SelectedValueChanged, cmbFlow.SelectedValueChanged, cmbFinsTyp.SelectedValueChanged, cmbDeltaT.SelectedValueChanged, cmbTypeInvisible.SelectedValueChanged, cmbType.SelectedValueChanged, cmbTempIn.SelectedValueChanged
+        Clean()
+    End Sub
+
+    Private Sub chkRecommended_CheckedChanged(sender As Object, e As EventArgs) Handles chkRecommended.CheckedChanged
+        ' Recommended picks the series from the inlet temperature, so the series boxes are
+        ' editable only without it, as the designer leaves them.
+        chkS3.Enabled = Not chkRecommended.Checked
+        chkH4.Enabled = Not chkRecommended.Checked
+        chkM6.Enabled = Not chkRecommended.Checked
+        chkN7.Enabled = Not chkRecommended.Checked
+        chkL8.Enabled = Not chkRecommended.Checked
+        chkV10.Enabled = Not chkRecommended.Checked
+        chkI12.Enabled = Not chkRecommended.Checked
+        Clean()
+    End Sub
+
+    Private Sub cmbTubesMaterial_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbTubesMaterial.SelectedIndexChanged
+        ' The model list holds only coils of the chosen tube material.
+        UpdateBrineUnitList()
         Clean()
     End Sub
 

@@ -229,6 +229,27 @@ Partial Public Class MainForm
 
     End Sub
 
+    Private Sub lblList_Click(sender As Object, e As EventArgs) Handles lblList.Click
+        ShowWait()
+        ' In CSV mode the search reads no form input and skips every filter, so all models of the
+        ' family, with their prices, are appended to CSVString instead of the grid.
+        CSVMode = True
+        CSVDelimiter = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
+        CSVString = ""
+        RICERCA_UNIT()
+        CSVMode = False
+        HideWait()
+
+        ' Named and opened as the PDF prints are. The file is written first, so it stays in the
+        ' temporary folder when no program can open it.
+        Dim nomeFile As String = System.IO.Path.GetTempFileName() + ".csv"
+        System.IO.File.WriteAllText(nomeFile, CSVString)
+        Try
+            Process.Start(nomeFile)
+        Catch ex As Exception
+        End Try
+    End Sub
+
     Public Function GetDryCondenserCode(ByVal item As DryCondenserData, ByRef TIPO As String, ByVal selectedFan As Fan, ByRef CodeTraduced As String)
         Dim myCodice As Object
 

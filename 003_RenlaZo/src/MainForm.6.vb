@@ -530,4 +530,35 @@ Partial Public Class MainForm
     End Sub
 
 
+
+    ''' <summary>
+    ''' The Coil field named by dove: KW, KWY, KW6 or KW6Y for unit coolers, WKW, WKWY, WKW6 or
+    ''' WKW6Y for brine coolers. An unknown name throws.
+    ''' </summary>
+    Public Function get_wkw_or_kw_value(ByVal dove As String, ByVal coil As Coil) As Double
+        Return ReflectionFunctions.GetDouble(dove, coil)
+    End Function
+
+    ''' <summary>
+    ''' The air flow in m³/h of the Coil field named: ARIA, ARIAY, ARIA6 or ARIA6Y.
+    ''' </summary>
+    Public Function get_air_value(ByVal field As String, ByVal coil As Coil) As Double
+        Return ReflectionFunctions.GetDouble(field, coil)
+    End Function
+
+    ''' <summary>
+    ''' The air throw in m of the Coil field named: FRECCIA, FRECCIAY, FRECCIA6 or FRECCIA6Y.
+    ''' </summary>
+    Public Function get_arrow_value(ByVal field As String, ByVal coil As Coil) As Double
+        Return ReflectionFunctions.GetDouble(field, coil)
+    End Function
+
+    ''' <summary>
+    ''' The coil volume in dm³ that the ASSORBIMENTO row of the code holds; an empty field gives 0.
+    ''' </summary>
+    Public Function get_volume(ByVal code As String, ByVal volume As Object) As Double
+        If volume Is Nothing OrElse IsDBNull(volume) Then Return 0
+        Return CDbl(volume)
+    End Function
+
 End Class

@@ -431,6 +431,240 @@ Partial Public Class MainForm
       Return REcalcOk
    End Function
    ''' <summary>
+   ''' The twin of calc_heating_cycle for a brine-cooler coil: it searches for a circuit count
+   ''' whose pressure drop lies strictly between the two limits, each pass running calc_cooling
+   ''' once, and ContinueRecalc picks every next count. A coil that comes in as Nothing is looked
+   ''' up from the code and handed back. The air flow is the coil's for the code's variant
+   ''' (character 14 "6" and character 17 "Y", as STAMPA reads them), corrected for the supply.
+   ''' A brine unit has one coil, so the capacity band is not split as for the dry coolers.
+   ''' </summary>
+   Public Function calc_cooling_cycle(code As String,
+                                      ByRef coil As Coil,
+                                      capacityFilter As Boolean,
+                                      capacityValueForFilter As Double) As Boolean
+      If code = "" Then Return False
+      If coil Is Nothing Then
+         coil = CoilFunctions.GetData(TIPO_DATO_DA_RICERCARE, code, Obsoleti(), cmbTubesMaterial.Text)
+         If coil Is Nothing Then Return False
+      End If
+      REcalcOk = True
+
+      Dim airData As String = "ARIA"
+      If Mid(code, 14, 1) = "6" Then airData &= "6"
+      If Mid(code, 17, 1) = "Y" Then airData &= "Y"
+      Dim airFlowRate As Double = get_air_value(airData, coil) * BrineUnit_AirFlowRateSupplyCorrection(coil)
+
+      Dim recalcCode As String = Nothing
+      Dim maxTubes As Double = 0
+      Dim nRows As Integer = 0
+      Dim tubesForRank As Double = 0
+      Dim iterations As Int32 = 16
+      Dim NCIRC_ As Integer = 1
+      Dim con_NCIRC As Boolean = False
+      Try
+         NCIRC_ = Integer.Parse(txtREcalcCCC.Text)
+         con_NCIRC = True
+      Catch ex As Exception
+      End Try
+      If NCIRC_ <= 0 Then NCIRC_ = 1 : con_NCIRC = False
+
+      Dim pressureDropMin, pressureDropMax As Double
+      pressureDropMin = CDbl(txtPressureDropMin.Text)
+      pressureDropMax = CDbl(txtPressureDropMax.Text)
+
+      Dim filterMinCapacity As Double = 0, filterMaxCapacity As Double = 0
+      If capacityFilter = True Then
+         filterMinCapacity = capacityValueForFilter * (1.0 - PRECISION / 100.0) * tolerance * 1000
+         filterMaxCapacity = capacityValueForFilter * (1.0 + PRECISION / 100.0) * (1 + tolerance) * 1000
+      End If
+      Dim circuitsId As Integer = 0
+      Dim convertedCapacity As Int32 = 0
+      Dim countsForStopLoop As New List(Of Int32)
+      Dim lastIncreaseDecrease As Int32 = 0
+      Do
+         Try
+            calc_cooling(code, NCIRC_, airFlowRate, maxTubes, nRows, tubesForRank, recalcCode, filterMinCapacity, filterMaxCapacity, convertedCapacity)
+         Catch ex As Exception
+         End Try
+         ' A circuit count typed by the user is used as is: one engine run and no search.
+         If con_NCIRC Then Exit Do
+         ' 1041 marks a capacity below the band and 1042 one above it, as in calc_heating_cycle.
+         If REcalcOk = True And filterMinCapacity > 0 Then
+            If CAPACITA_RECALC < filterMinCapacity / 1000 Then
+               convertedCapacity = 1041
+               REcalcOk = False
+            ElseIf CAPACITA_RECALC > filterMaxCapacity / 1000 Then
+               convertedCapacity = 1042
+               REcalcOk = False
+            End If
+         End If
+         Dim inRange As Boolean = REcalcOk And PERDITA_DI_CARICO > pressureDropMin And PERDITA_DI_CARICO < pressureDropMax
+         ' When the search ends on a failed run the whole cycle fails; otherwise the last count
+         ' run is the answer, in the band or not.
+         If Not ContinueRecalc(inRange, circuitsId, iterations, NCIRC_, lastIncreaseDecrease, convertedCapacity, pressureDropMin, pressureDropMax, countsForStopLoop) Then
+            If REcalcOk = False Then Return False
+            Exit Do
+         End If
+      Loop
+
+      If PERDITA_DI_CARICO > pressureDropMin And
+        PERDITA_DI_CARICO < pressureDropMax Then
+         PERDITA_DI_CARICO_SIGN = ""
+      Else
+         PERDITA_DI_CARICO_SIGN = "*"
+      End If
+      CODICE_RECALC = recalcCode
+      N_CIRCUITI = NCIRC_
+      Return REcalcOk
+   End Function
+
+   ''' <summary>
+   ''' Moves nCirc to the next circuit count of the search and returns True, or returns False to
+   ''' end it. A count in the band (inRange) is the answer. Otherwise only a run that gave a
+   ''' pressure drop can steer: a good run (convertedCapacity 0) or one whose capacity fell outside
+   ''' the band (1041, 1042); any other code is an engine failure. More circuits lower the drop,
+   ''' so a drop at or above the maximum steps up and one at or below the minimum steps down; a
+   ''' drop inside the band leaves only the capacity out, which no count mends. The step is
+   ''' iterations (16) and is quartered at each change of direction (16, 4, 1), since the band
+   ''' then lies between the last two counts. The count stays between 1 and all the tubes
+   ''' (TT_PACCO * RANGHI_PACCO); the end of that range, or a count already tried
+   ''' (countsForStopLoop), ends the search. circuitsId keeps the last count outside the band.
+   ''' </summary>
+   Friend Function ContinueRecalc(ByVal inRange As Boolean,
+                                  ByRef circuitsId As Integer,
+                                  ByRef iterations As Integer,
+                                  ByRef nCirc As Integer,
+                                  ByRef lastIncreaseDecrease As Integer,
+                                  ByVal convertedCapacity As Integer,
+                                  ByVal pressureDropMin As Double,
+                                  ByVal pressureDropMax As Double,
+                                  ByVal countsForStopLoop As List(Of Integer)) As Boolean
+      If Not countsForStopLoop.Contains(nCirc) Then countsForStopLoop.Add(nCirc)
+      If inRange Then Return False
+      If convertedCapacity <> 0 And convertedCapacity <> 1041 And convertedCapacity <> 1042 Then Return False
+
+      Dim direction As Integer
+      If PERDITA_DI_CARICO >= pressureDropMax Then
+         direction = 1
+      ElseIf PERDITA_DI_CARICO <= pressureDropMin Then
+         direction = -1
+      Else
+         Return False
+      End If
+      circuitsId = nCirc
+
+      If lastIncreaseDecrease * direction < 0 And iterations > 1 Then iterations = iterations / 4
+      Dim nextCirc As Integer = nCirc + direction * Math.Max(iterations, 1)
+      nextCirc = Math.Max(1, Math.Min(nextCirc, CInt(TT_PACCO * RANGHI_PACCO)))
+      If nextCirc = nCirc Or countsForStopLoop.Contains(nextCirc) Then Return False
+
+      lastIncreaseDecrease = nextCirc - nCirc
+      nCirc = nextCirc
+      Return True
+   End Function
+
+   ''' <summary>
+   ''' Decodes a brine-cooler coil code into the engine's inputs. The fin pitch in mm comes from
+   ''' character 4, as STAMPA prints it: S 3, H 4 (4.5 for "D" coils), M 6, N 7, L 8, V 10, I 12;
+   ''' another letter gives 0, which leaves the engine its default. Tubes, geometry, fin level and
+   ''' aluminium fins take the dry coolers' values of calc_heating (3, 3, 4, 2). Length, height,
+   ''' rows and tubes per row are the coil's pack (DIMENSIONI_PACCO), and all its tubes are the
+   ''' most circuits it can have.
+   ''' </summary>
+   Public Sub GetPropertiesFromCoilCode(ByVal code As String,
+                                        ByRef tubesMat As Integer,
+                                        ByRef geometry As Integer,
+                                        ByRef MS_USCITA As Integer,
+                                        ByRef LEV_JPBAT As Integer,
+                                        ByRef PASSO_ALETTE As Double,
+                                        ByRef height As Integer,
+                                        ByRef length As Integer,
+                                        ByRef nRows As Integer,
+                                        ByRef maxTubes As Double,
+                                        ByRef tubesForRank As Double)
+      tubesMat = 3
+      geometry = 3
+      LEV_JPBAT = 4
+      MS_USCITA = 2
+
+      Select Case Mid(code, 4, 1)
+         Case "S"
+            PASSO_ALETTE = 3
+         Case "H"
+            If Strings.Left(code, 1) = "D" Then
+               PASSO_ALETTE = 4.5
+            Else
+               PASSO_ALETTE = 4
+            End If
+         Case "M"
+            PASSO_ALETTE = 6
+         Case "N"
+            PASSO_ALETTE = 7
+         Case "L"
+            PASSO_ALETTE = 8
+         Case "V"
+            PASSO_ALETTE = 10
+         Case "I"
+            PASSO_ALETTE = 12
+         Case Else
+            PASSO_ALETTE = 0
+      End Select
+
+      DIMENSIONI_PACCO(code)
+      length = LUNGHEZZA_PACCO
+      height = ALTEZZA_PACCO
+      nRows = RANGHI_PACCO
+      tubesForRank = TT_PACCO
+      maxTubes = TT_PACCO * RANGHI_PACCO
+   End Sub
+
+   ''' <summary>
+   ''' Sets the _PACCO fields from the pack of the coil in the code (PackFunctions), or all to 0
+   ''' when there is none. A dry code keys its pack by DIA, COL, RR and GEO (characters 4, 6, 7 and
+   ''' 8): one bank's pack, whatever RIGA. A brine code keys it as CERCA_DIM keys DIMENSIONI:
+   ''' characters 6 to 9, or 6 to 12 when they start with "20" or "22".
+   ''' </summary>
+   Public Sub DIMENSIONI_PACCO(ByVal code As String)
+      Dim CODICE As String
+      If TIPO_DATO_DA_RICERCARE = DATA_TYPE.DRY Then
+         CODICE = Mid(code, 4, 1) & Mid(code, 6, 3)
+      Else
+         CODICE = Mid(code, 6, 4)
+         If CODICE.StartsWith("20") Or CODICE.StartsWith("22") Then
+            CODICE = Mid(code, 6, 7)
+         End If
+      End If
+
+      Dim pack As Pack = PackFunctions.GetData(TIPO_DATO_DA_RICERCARE, CODICE)
+      If pack Is Nothing Then
+         LUNGHEZZA_PACCO = 0
+         ALTEZZA_PACCO = 0
+         RANGHI_PACCO = 0
+         TT_PACCO = 0
+      Else
+         LUNGHEZZA_PACCO = pack.LUNGHEZZA
+         ALTEZZA_PACCO = pack.ALTEZZA
+         RANGHI_PACCO = pack.RANGHI
+         TT_PACCO = pack.TUBI
+      End If
+   End Sub
+
+   ''' <summary>
+   ''' Sets the dry cooler's engine inputs, read as calc_cooling reads its own: the fluid and its
+   ''' concentration, the air and fluid inlet temperatures, the relative humidity as a fraction
+   ''' (55 becomes 0.55), and the model's air flow (PORT), which calc_heating scales by the fan's
+   ''' K_PORTATA.
+   ''' </summary>
+   Public Sub DATI_TECNICI(ByVal selectedItem As DryCondenserData)
+      FLUIDO = 0
+      PERC_FLUIDO = 0
+      GetValuesFromFluid(FLUIDO, PERC_FLUIDO)
+      TEMPERATURA_ARIA = CDbl(txtTempAirIn.Text)
+      UMIDITA_RELATIVA = CDbl(txtRHIN.Text) / 100.0
+      TEMPERATURA_IN = CDbl(txtTemp.Text)
+      PORTATA_ARIA = selectedItem.PORT
+   End Sub
+   ''' <summary>
    ''' Same sequence as calc_cooling but for a dry-cooler coil. The geometry comes from the _PACCO
    ''' fields, and the selected fan's K_PORTATA scales the air flow.
    ''' </summary>

@@ -550,6 +550,58 @@ Partial Public Class MainForm
         LoadFinsSuppliers()
     End Sub
 
+
+    ''' <summary>
+    ''' A first call into the REcalc library while the form loads: a Declare binds on its first
+    ''' call, so the first selection does not wait for the library. Its answer is not used, and a
+    ''' missing library is left for the selections to meet.
+    ''' </summary>
+    Private Sub calc_fake()
+        Dim den, cp, lambda, mu, tc, pr As Double
+        Try
+            FHCProperties(1, 0, 20, den, cp, lambda, mu, tc, pr)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The password that the update service receives with each check (VersionInfo.Password): the
+    ''' MD5 of the product's name, user and serial. It plays no part in the licence check.
+    ''' </summary>
+    Private Sub CalculatePassword()
+        VersionInfo.Password = MakeMd5(VersionInfo.Software & VersionInfo.Username & VersionInfo.Serial)
+    End Sub
+
+    Private Const UPDATE_CHECK_INTERVAL_MS As Integer = 3600000
+
+    ''' <summary>
+    ''' Checks for a newer version as frmLoadingAndUpdate does at start, then once an hour while
+    ''' runThread is set. It waits in short sleeps, so it ends soon after the form closes
+    ''' (MainForm_FormClosed), and as a background thread it never keeps the process alive. A
+    ''' failed check waits for the next one.
+    ''' </summary>
+    Private Sub UpdateThread()
+        System.Threading.Thread.CurrentThread.IsBackground = True
+        While runThread
+            Try
+                If UpdateProject.Update.AvailableUpdates("GALVENOR", VersionInfo.Password, "Renlazo", VersionInfo.Version, "", GlobalVars.regCtl.GetProxy) Then
+                    If UpdateProject.Update.DownloadLastVersion("GALVENOR", VersionInfo.Password, "Renlazo", VersionInfo.Version, "", "English", GlobalVars.regCtl.GetProxy) Then
+                        Environment.Exit(0)
+                    End If
+                End If
+            Catch ex As Exception
+            End Try
+            Dim waited As Integer = 0
+            While runThread And waited < UPDATE_CHECK_INTERVAL_MS
+                System.Threading.Thread.Sleep(200)
+                waited += 200
+            End While
+        End While
+    End Sub
+
+    Private Sub MainForm_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        runThread = False
+    End Sub
     Private Sub LoadFinsSuppliers()
         Dim suppliers As List(Of String) = FanFunctions.GetSuppliers()
 

@@ -60,7 +60,7 @@ Partial Public Class MainForm
     ''' while assigning through the indexer replaces the value. Reading a missing key through the
     ''' indexer throws KeyNotFoundException; TryGetValue returns False instead.
     ''' </summary>
-    Dim dictionaryValue As Dictionary(Of String, String)
+    Dim dictionaryValue As New Dictionary(Of String, String)
     ''' <summary>
     ''' One OleDbConnection held for the form. Commands on it need it open before they execute, and
     ''' it keeps its database handle until Close or Dispose is called.
@@ -194,8 +194,8 @@ Partial Public Class MainForm
     ''' argument is read from the wrong slot. Inputs are ByVal. Each ByRef Double passes the address
     ''' of the caller's variable for the library to write a result into, so passing an expression
     ''' instead of a variable loses that result. VB Integer is 32-bit, so the integer flags and the
-    ''' millisecond timeout travel as 4-byte values. _code and _fluidName are marshalled as ANSI
-    ''' BSTRs; the other string parameters use the Declare default of ANSI strings.
+    ''' millisecond timeout travel as 4-byte values. The string parameters are marshalled as
+    ''' ANSI LPStr; the library allocates what it returns in _code and _fluidName.
     ''' </summary>
     Public Declare Function RECALC Lib "REcalc" Alias "DLLv7" ( _
  ByVal mode As Integer, _
@@ -268,12 +268,12 @@ Partial Public Class MainForm
  ByRef _inletWaterOnAir As Double, _
  ByRef _outletWaterOnAir As Double, _
  ByRef _inletVaporFraction As Double, _
- <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.AnsiBStr)> ByRef _code As String, _
- <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.AnsiBStr)> ByRef _fluidName As String, _
+ <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByRef _code As String, _
+ <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByRef _fluidName As String, _
  ByRef _evaporationOrCondensationPressure As Double, _
- ByRef password As String, _
+ <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByRef password As String, _
  ByVal airProperties As Double, _
- ByRef userDefinedFluidName As String, _
+ <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByRef userDefinedFluidName As String, _
  ByVal userDefinedFluidSpecificHeat As Double, _
  ByVal userDefinedFluidSpecificWeight As Double, _
  ByVal userDefinedFluidViscosity As Double, _

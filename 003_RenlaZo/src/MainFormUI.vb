@@ -70,6 +70,49 @@ Partial Public Class MainForm
             Return OBSOLETI_MODE.ACTUAL
         End If
     End Function
+
+    ''' <summary>
+    ''' Each takes away the result panel that STAMPA laid over the form, with the result control on
+    ''' it, and does nothing when none is shown.
+    ''' </summary>
+    Private Sub RemoveUnitResult()
+        If panelUnitResult Is Nothing Then Exit Sub
+        Me.Controls.Remove(panelUnitResult)
+        panelUnitResult.Dispose()
+        panelUnitResult = Nothing
+        unitResult = Nothing
+    End Sub
+
+    Private Sub RemoveBrineResult()
+        If panelBrineResult Is Nothing Then Exit Sub
+        Me.Controls.Remove(panelBrineResult)
+        panelBrineResult.Dispose()
+        panelBrineResult = Nothing
+        brineResult = Nothing
+    End Sub
+
+    Private Sub RemoveCondResult()
+        If panelCondResult Is Nothing Then Exit Sub
+        Me.Controls.Remove(panelCondResult)
+        panelCondResult.Dispose()
+        panelCondResult = Nothing
+        condResult = Nothing
+    End Sub
+
+    Private Sub RemoveDryResult()
+        If panelDryResult Is Nothing Then Exit Sub
+        Me.Controls.Remove(panelDryResult)
+        panelDryResult.Dispose()
+        panelDryResult = Nothing
+        dryResult = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Shown when a data sheet cannot be built, mostly because the model's data are missing.
+    ''' </summary>
+    Private Sub ShowErrorMessage()
+        MsgBox(Translate("Data not found", countryLang), MsgBoxStyle.Exclamation)
+    End Sub
     Private Sub InvisibleAllPanels(ByVal isMain As Boolean)
         RemoveCondResult()
         RemoveDryResult()

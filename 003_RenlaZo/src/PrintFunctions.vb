@@ -467,8 +467,8 @@ Public Module PrintFunctions
 
                     passo = 85
 
-                    ' There is no existence check here. A missing drawing raises into the outer
-                    ' handler, which shows the error and returns False without opening the file.
+                    ' As in the text-box overload, a missing drawing PDF appends nothing.
+                    If System.IO.File.Exists(way + "\pdf\" + stampaRenlazoUnit + ".pdf") Then
                     Dim reader As New PdfReader(way + "\pdf\" + stampaRenlazoUnit + ".pdf")
 
                     Dim n As Integer = reader.NumberOfPages
@@ -491,6 +491,7 @@ Public Module PrintFunctions
                             Dcon.AddTemplate(page, 1.0F, 0, 0, 1.0F, 0, 0)
                         End If
                     Next
+                    End If
                     passo = 87
                 End If
 
@@ -1198,7 +1199,8 @@ Public Module PrintFunctions
         Dim arr As New List(Of String)
         Dim s As String = ""
 
-        For Each ch As Char In txt.Text.ToCharArray
+        ' Mono's RichTextBox keeps CRLF where Windows' gives LF: one break each.
+        For Each ch As Char In txt.Text.Replace(vbCrLf, vbLf).ToCharArray
 
             If ch.GetHashCode = &HA000A Or ch = vbCr Or ch = vbCrLf Then
                 arr.Add(s)
