@@ -467,8 +467,8 @@ Public Module PrintFunctions
 
                     passo = 85
 
-                    ' As in the text-box overload, a missing drawing PDF appends nothing.
-                    If System.IO.File.Exists(way + "\pdf\" + stampaRenlazoUnit + ".pdf") Then
+                    ' There is no existence check here. A missing drawing raises into the outer
+                    ' handler, which shows the error and returns False without opening the file.
                     Dim reader As New PdfReader(way + "\pdf\" + stampaRenlazoUnit + ".pdf")
 
                     Dim n As Integer = reader.NumberOfPages
@@ -491,7 +491,6 @@ Public Module PrintFunctions
                             Dcon.AddTemplate(page, 1.0F, 0, 0, 1.0F, 0, 0)
                         End If
                     Next
-                    End If
                     passo = 87
                 End If
 
