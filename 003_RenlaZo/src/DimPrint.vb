@@ -98,14 +98,10 @@ Public Class DimPrint
     End Sub
 
     Private Sub picCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picCancel.Click
-        Try
-            Dim container As Control = Me.Parent
-            container.Controls.Remove(Me)
-            ' The unit results lay the view on a panel over themselves: the panel goes too.
-            If Not fromDim Then container.Parent.Controls.Remove(container)
-        Catch ex As Exception
-
-        End Try
+        Dim container As Control = Me.Parent
+        container.Controls.Remove(Me)
+        ' The unit results lay the view on a panel over themselves: the panel goes too.
+        If Not fromDim Then container.Parent.Controls.Remove(container)
     End Sub
 
 End Class

@@ -367,25 +367,19 @@ Partial Public Class MainForm
     Private Sub cmbDimProduct_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbDimProduct.SelectedIndexChanged
         ' The list holds the dictionary keys, so the picked entry names its product. Clearing the
         ' list leaves no selection and the fields as they were.
-        Try
-            If cmbDimProduct.SelectedIndex < 0 Then Exit Sub
-            Dim cp As ColdRoomProduct = ColdRoomProductsDict.Item(cmbDimProduct.SelectedItem.ToString)
-            txtDimTFreeze.Text = CStr(cp.TFreeze)
-            txtDimSpecificHeatUp.Text = CStr(cp.SpecificHeatUp)
-            txtDimSpecificHeatEqual.Text = CStr(cp.SpecificHeatEqual)
-            txtDimSpecificHeatDown.Text = CStr(cp.SpecificHeatDown)
-            txtDimHeatRespiration.Text = CStr(cp.HeatRespiration)
-        Catch ex As Exception
-        End Try
+        If cmbDimProduct.SelectedIndex < 0 Then Exit Sub
+        Dim cp As ColdRoomProduct = ColdRoomProductsDict.Item(cmbDimProduct.SelectedItem.ToString)
+        txtDimTFreeze.Text = CStr(cp.TFreeze)
+        txtDimSpecificHeatUp.Text = CStr(cp.SpecificHeatUp)
+        txtDimSpecificHeatEqual.Text = CStr(cp.SpecificHeatEqual)
+        txtDimSpecificHeatDown.Text = CStr(cp.SpecificHeatDown)
+        txtDimHeatRespiration.Text = CStr(cp.HeatRespiration)
     End Sub
 
     Private Sub cmbMaterials_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbMaterials.SelectedIndexChanged
-        Try
-            If cmbMaterials.SelectedIndex < 0 Then Exit Sub
-            Dim cmat As ColdRoomMaterial = ColdRoomMaterialsDict.Item(cmbMaterials.SelectedItem.ToString)
-            txtDimIsolationDispersion.Text = CStr(cmat.Dispersion)
-        Catch ex As Exception
-        End Try
+        If cmbMaterials.SelectedIndex < 0 Then Exit Sub
+        Dim cmat As ColdRoomMaterial = ColdRoomMaterialsDict.Item(cmbMaterials.SelectedItem.ToString)
+        txtDimIsolationDispersion.Text = CStr(cmat.Dispersion)
     End Sub
 
     Private Sub txtDim_Enter(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -406,10 +400,7 @@ Partial Public Class MainForm
     txtDimLighting.Enter, _
     txtDimSpacePeople.Enter, _
     txtDimTExt.Enter
-        Try
-            CType(sender, TextBox).SelectAll()
-        Catch ex As Exception
-        End Try
+        CType(sender, TextBox).SelectAll()
     End Sub
 
     Private Sub txtDimRoom_TextChanged(sender As Object, e As EventArgs) Handles txtDimLength.TextChanged, txtDimWidth.TextChanged, txtDimHeight.TextChanged, txtDimPeople.TextChanged

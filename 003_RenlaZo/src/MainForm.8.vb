@@ -382,7 +382,7 @@ Partial Public Class MainForm
                Do While iterations > 1 And (NCIRC_ - iterations) > 0
                   iterations = iterations / 4
                Loop
-               lastIncreaseDecrease = iterations
+               lastIncreaseDecrease = -iterations
             Else
                NCIRC_ = NCIRC_ - lastIncreaseDecrease
                iterations = iterations / 4

@@ -11,8 +11,6 @@ Public Class DataJobsTests
     Private ReadOnly _form As MainForm
 
     Public Sub New()
-        ' The chosen family is module state: a new form starts from none, as at the program's start.
-        FunzioniUnitSelection.TIPO_DATO_DA_RICERCARE = Definitions.DATA_TYPE.NONE
         _form = NewMainForm()
     End Sub
 

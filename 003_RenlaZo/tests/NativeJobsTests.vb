@@ -1,8 +1,9 @@
 ''' <summary>
 ''' The jobs that rest on the native stand-ins (stubs/REcalc): the brine cooler (J7) and dry cooler
 ''' (J9) selections rated by DLLv7, the brine freezing-point check through FHCProperties, and the
-''' circuit search's stop in the pressure-drop band. Go runs at the form's default inputs (25 kW,
-''' PRECISION 10 %), through the family picture and Go as a user clicks them.
+''' circuit search's stop next to a pressure-drop band. Go runs at the form's default inputs (25 kW,
+''' PRECISION 10 %), through the family picture, Go, a row and the print picture as a user clicks
+''' them; every click that may show a message box goes through Answering.
 ''' </summary>
 Public Class NativeJobsTests
 
@@ -12,95 +13,90 @@ Public Class NativeJobsTests
         Return form
     End Function
 
-    Private Shared Function Go(ByVal form As MainForm, ByVal grid As String) As DataGridView
-        Raise(Field(Of PictureBox)(form, "picGo"), "Click")
-        Return Field(Of DataGridView)(form, grid)
+    Private Shared Function Go(ByVal form As MainForm) As List(Of String)
+        Return Answering(Sub() Raise(Field(Of PictureBox)(form, "picGo"), "Click"))
+    End Function
+
+    ''' <summary>
+    ''' Picks a row as a click on it does (it becomes the only selected row) and shows its data sheet.
+    ''' </summary>
+    Private Shared Function Sheet(ByVal form As MainForm, ByVal grid As DataGridView, ByVal row As Integer, ByVal result As String) As Control
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        Application.DoEvents()
+        Assert.Empty(Answering(Sub() Raise(Field(Of PictureBox)(form, "picPrint"), "Click")))
+        Return Field(Of Control)(form, result)
+    End Function
+
+    Private Shared Function Number(ByVal cell As DataGridViewCell) As Double
+        Return Double.Parse(CStr(cell.Value), Globalization.CultureInfo.InvariantCulture)
     End Function
 
     ''' <summary>
     ''' Capacities in the grid are DLLv7's, inside the 10 % band around 25 kW, and the data sheet of
-    ''' the picked model shows the same capacity and pressure drop.
+    ''' the picked model shows the same capacity and the same pressure drop, unflagged (in the band).
     ''' </summary>
-    Private Shared Sub AssertListedAndShown(ByVal form As MainForm, ByVal grid As DataGridView, ByVal result As String)
-        Assert.True(grid.Rows.Count >= 2, "models listed: " & grid.Rows.Count)
-        For Each row As DataGridViewRow In grid.Rows
-            Dim capacity As Double = Double.Parse(CStr(row.Cells(3).Value), Globalization.CultureInfo.InvariantCulture)
-            Assert.InRange(capacity, 22.5, 27.5)
+    Private Shared Sub AssertListedAndShown(ByVal form As MainForm, ByVal grid As String, ByVal result As String)
+        Assert.Empty(Go(form))
+        Dim models As DataGridView = Field(Of DataGridView)(form, grid)
+        Assert.True(models.Rows.Count >= 2, "models listed: " & models.Rows.Count)
+        For Each row As DataGridViewRow In models.Rows
+            Assert.InRange(Number(row.Cells(3)), 22.5, 27.5)
         Next
-        grid.Rows(1).Selected = True
-        Application.DoEvents()
-        Raise(Field(Of PictureBox)(form, "picPrint"), "Click")
-        Dim sheet As Control = Field(Of Control)(form, result)
-        Assert.NotNull(sheet)
-        Assert.StartsWith(CStr(grid.Rows(1).Cells(3).Value).Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) & " (", Field(Of Label)(sheet, "lblCapacity2").Text)
-        Assert.Equal(CStr(grid.Rows(1).Cells(6).Value), Field(Of Label)(sheet, "lblPressureDrop").Text)
+        Dim shown As Control = Sheet(form, models, 1, result)
+        Assert.NotNull(shown)
+        Assert.StartsWith(CStr(models.Rows(1).Cells(3).Value).Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) & " (", Field(Of Label)(shown, "lblCapacity2").Text)
+        Assert.Equal(CStr(models.Rows(1).Cells(6).Value), Field(Of Label)(shown, "lblPressureDrop").Text)
         form.Close()
     End Sub
 
     <Fact>
     Public Sub J7_BrineCoolerSelection()
-        Dim form As MainForm = Family("picBrineCooler")
-        AssertListedAndShown(form, Go(form, "gridUnitBrine"), "brineResult")
+        AssertListedAndShown(Family("picBrineCooler"), "gridUnitBrine", "brineResult")
     End Sub
 
     <Fact>
     Public Sub J9_DryCoolerSelection()
-        Dim form As MainForm = Family("picDryCooler")
-        AssertListedAndShown(form, Go(form, "gridCondersersDry"), "dryResult")
+        AssertListedAndShown(Family("picDryCooler"), "gridCondersersDry", "dryResult")
     End Sub
 
     ''' <summary>
-    ''' A fluid inlet below the glycol's freezing point (FHCProperties' tc) stops the brine search
-    ''' with its message; the default glycol (ETH. GLYCOL 30 %, -14.1 °C) lets -8 °C through.
+    ''' A fluid inlet (default -8 °C) below the fluid's freezing point (FHCProperties' tc) stops the
+    ''' brine search with its message; the default glycol (ETH. GLYCOL 30 %, -14.1 °C) lets it through
+    ''' (J7).
     ''' </summary>
     <Theory>
     <InlineData("WATER", 0.0)>
     <InlineData("ETH. GLYCOL 20%", -7.8)>
     Public Sub BrineFluidBelowFreezingPointStopsTheSearch(ByVal fluid As String, ByVal freezingPoint As Double)
         Dim form As MainForm = Family("picBrineCooler")
-        Dim cmbType As ComboBox = Field(Of ComboBox)(form, "cmbType")
-        cmbType.SelectedIndex = Field(Of ComboBox)(form, "cmbTypeInvisible").Items.IndexOf(fluid)
-        Field(Of TextBox)(form, "txtTemp").Text = "-8"
-        Field(Of TextBox)(form, "txtTempOut").Text = "-4"
-        Dim message As String = Nothing
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub()
-                                    For Each open As Form In Application.OpenForms
-                                        If open.GetType().Name.Contains("MessageBox") Then
-                                            message = Field(Of String)(open, "msgbox_text")
-                                            open.Close()
-                                            closer.Stop()
-                                            Exit For
-                                        End If
-                                    Next
-                                End Sub
-        closer.Start()
-        Dim grid As DataGridView = Go(form, "gridUnitBrine")
-        closer.Stop()
-        Assert.Equal("Temp.In < " & freezingPoint.ToString(), message)
-        Assert.Equal(0, grid.Rows.Count)
+        Field(Of ComboBox)(form, "cmbType").SelectedIndex = Field(Of ComboBox)(form, "cmbTypeInvisible").Items.IndexOf(fluid)
+        Assert.Equal({"Temp.In < " & freezingPoint.ToString()}, Go(form))
+        Assert.Equal(0, Field(Of DataGridView)(form, "gridUnitBrine").Rows.Count)
         form.Close()
     End Sub
 
     ''' <summary>
-    ''' The circuit search stops on a count whose pressure drop lies inside the band (no "*" on the
-    ''' data sheet); when no count falls inside a narrow band it stops outside and flags it "*".
+    ''' When no circuit count gives a drop inside a narrow band (42-46 kPa), the search stops on the
+    ''' last count above it: the data sheet flags that drop with "*", and the same model with one
+    ''' circuit more (typed, so no search) drops below the band.
     ''' </summary>
-    <Theory>
-    <InlineData("30", "80", "")>
-    <InlineData("40", "41", "*")>
-    Public Sub CircuitSearchStopsInThePressureDropBand(ByVal min As String, ByVal max As String, ByVal sign As String)
+    <Fact>
+    Public Sub CircuitSearchStopsNextToANarrowPressureDropBand()
         Dim form As MainForm = Family("picDryCooler")
-        Field(Of TextBox)(form, "txtPressureDropMin").Text = min
-        Field(Of TextBox)(form, "txtPressureDropMax").Text = max
-        Dim grid As DataGridView = Go(form, "gridCondersersDry")
-        Assert.True(grid.Rows.Count >= 1)
-        grid.Rows(0).Selected = True
-        Application.DoEvents()
-        Raise(Field(Of PictureBox)(form, "picPrint"), "Click")
-        Dim drop As String = Field(Of Label)(Field(Of Control)(form, "dryResult"), "lblPressureDrop").Text
-        Assert.Equal(CStr(grid.Rows(0).Cells(6).Value) & sign, drop)
-        If sign = "" Then Assert.InRange(CDbl(drop), CDbl(min), CDbl(max))
+        Field(Of TextBox)(form, "txtPressureDropMin").Text = "42"
+        Field(Of TextBox)(form, "txtPressureDropMax").Text = "46"
+        Assert.Empty(Go(form))
+        Dim grid As DataGridView = Field(Of DataGridView)(form, "gridCondersersDry")
+        Dim model As String = CStr(grid.Rows(0).Cells(1).Value)
+        Dim circuits As Integer = CInt(grid.Rows(0).Cells(2).Value)
+        Assert.True(Number(grid.Rows(0).Cells(6)) > 46)
+        Assert.Equal(CStr(grid.Rows(0).Cells(6).Value) & "*", Field(Of Label)(Sheet(form, grid, 0, "dryResult"), "lblPressureDrop").Text)
+
+        Field(Of TextBox)(form, "txtREcalcCCC").Text = CStr(circuits + 1)
+        Assert.Empty(Go(form))
+        Assert.Equal(model, CStr(grid.Rows(0).Cells(1).Value))
+        Assert.Equal(circuits + 1, CInt(grid.Rows(0).Cells(2).Value))
+        Assert.True(Number(grid.Rows(0).Cells(6)) < 42)
         form.Close()
     End Sub
 

@@ -14,6 +14,8 @@ Public Module TestEnvironment
     ''' MainForm. A new one for each call.
     ''' </summary>
     Public Function NewMainForm() As MainForm
+        ' No family is chosen at the program's start.
+        FunzioniUnitSelection.TIPO_DATO_DA_RICERCARE = Definitions.DATA_TYPE.NONE
         RenlaZo.My.MyProject.Forms.MainForm = Nothing
         Dim form As MainForm = RenlaZo.My.MyProject.Forms.MainForm
         form.Show()
