@@ -1,5 +1,3 @@
-Imports System.Diagnostics
-Imports System.IO
 Imports System.Runtime.InteropServices
 
 Public Class StartTests
