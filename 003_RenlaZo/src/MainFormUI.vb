@@ -76,35 +76,30 @@ Partial Public Class MainForm
     ''' it, and does nothing when none is shown.
     ''' </summary>
     Private Sub RemoveUnitResult()
-        If panelUnitResult Is Nothing Then Exit Sub
-        Me.Controls.Remove(panelUnitResult)
-        panelUnitResult.Dispose()
-        panelUnitResult = Nothing
+        RemoveResultPanel(panelUnitResult)
         unitResult = Nothing
     End Sub
 
     Private Sub RemoveBrineResult()
-        If panelBrineResult Is Nothing Then Exit Sub
-        Me.Controls.Remove(panelBrineResult)
-        panelBrineResult.Dispose()
-        panelBrineResult = Nothing
+        RemoveResultPanel(panelBrineResult)
         brineResult = Nothing
     End Sub
 
     Private Sub RemoveCondResult()
-        If panelCondResult Is Nothing Then Exit Sub
-        Me.Controls.Remove(panelCondResult)
-        panelCondResult.Dispose()
-        panelCondResult = Nothing
+        RemoveResultPanel(panelCondResult)
         condResult = Nothing
     End Sub
 
     Private Sub RemoveDryResult()
-        If panelDryResult Is Nothing Then Exit Sub
-        Me.Controls.Remove(panelDryResult)
-        panelDryResult.Dispose()
-        panelDryResult = Nothing
+        RemoveResultPanel(panelDryResult)
         dryResult = Nothing
+    End Sub
+
+    Private Sub RemoveResultPanel(ByRef panel As Panel)
+        If panel Is Nothing Then Exit Sub
+        Me.Controls.Remove(panel)
+        panel.Dispose()
+        panel = Nothing
     End Sub
 
     ''' <summary>

@@ -12,18 +12,11 @@ Public Class J14_PdfPrintTests
     Implements IDisposable
 
     Private ReadOnly pdfsBefore As New HashSet(Of String)(Directory.GetFiles(Path.GetTempPath(), "*.pdf"))
-    Private WithEvents closeMessages As New Timer With {.Interval = 200}
 
     Public Sub New()
         ' The program runs from its own folder: PrintFunctions finds its header logo (REbmp)
         ' against the working directory.
         Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
-    End Sub
-
-    Private Sub closeMessages_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles closeMessages.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal Then f.Close()
-        Next
     End Sub
 
     ''' <summary>
@@ -35,9 +28,7 @@ Public Class J14_PdfPrintTests
         Raise(Field(Of PictureBox)(result, "picPrint"), "Click")
         Dim print As DimPrint = Field(Of DimPrint)(result, "print")
         print.txtClient.Text = client
-        closeMessages.Start()
-        Raise(print.picPrint, "Click")
-        closeMessages.Stop()
+        Answering(Sub() Raise(print.picPrint, "Click"))
 
         Dim pdf As String = Directory.GetFiles(Path.GetTempPath(), "*.pdf").Single(Function(p) Not pdfsBefore.Contains(p))
         Dim reader As New PdfReader(pdf)
@@ -89,7 +80,6 @@ Public Class J14_PdfPrintTests
     Public Sub Dispose() Implements IDisposable.Dispose
         regCtl.RenlaZoModPrint = False
         MainForm.txt_Client = ""
-        closeMessages.Dispose()
         For Each pdf As String In Directory.GetFiles(Path.GetTempPath(), "*.pdf").Where(Function(p) Not pdfsBefore.Contains(p))
             File.Delete(pdf)
             ' GetTempFileName made the empty .tmp file whose name the PDF extends.
