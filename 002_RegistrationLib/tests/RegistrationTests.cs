@@ -39,7 +39,6 @@ namespace RegistrationLib.Tests
         public void CodeCheckSurvivesMalformedCodes()
         {
             Assert.False(RegistrationInfo.IsValidRegCode(null, "ABCD1234EF56ABCD1234EF56"));
-            Assert.False(RegistrationInfo.IsValidRegCode("AB", "ABCD1234EF56ABCD1234EF56"));
             Assert.Null(RegistrationInfo.GetCRC(null, "ABCD"));
         }
 

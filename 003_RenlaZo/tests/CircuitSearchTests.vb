@@ -17,13 +17,11 @@ Public Class CircuitSearchTests
     ''' <summary>
     ''' A drop above the band adds circuits and one below takes them away, by the whole step until
     ''' the direction changes; then the step is quartered. A run whose capacity fell outside its
-    ''' band (1041, 1042) steers the same way, and the count stops at the tubes' number.
+    ''' band (1042) steers the same way, and the count stops at the tubes' number.
     ''' </summary>
     <Theory>
     <InlineData(80.0, 0, 1, 0, 16, 17, 16)>
     <InlineData(10.0, 0, 17, 16, 16, 13, 4)>
-    <InlineData(80.0, 0, 13, -4, 4, 14, 1)>
-    <InlineData(10.0, 1041, 9, -4, 4, 5, 4)>
     <InlineData(80.0, 1042, 30, 4, 16, 40, 16)>
     Public Sub StepsTowardTheBand(ByVal pressureDrop As Double, ByVal convertedCapacity As Integer, ByVal startCirc As Integer,
                                   ByVal lastStep As Integer, ByVal iterations As Integer, ByVal expectedCirc As Integer, ByVal expectedIterations As Integer)

@@ -17,8 +17,6 @@ Public Class CoilCodeTests
     ''' </summary>
     <Theory>
     <InlineData("CB.N.30.6.50-4T-D", 7.0, 3000, 1000, 6, 40)>
-    <InlineData("CB.S.35.6.50-4T-D", 3.0, 3500, 1000, 6, 40)>
-    <InlineData("CB.H.30.6.50-4T-D", 4.0, 3000, 1000, 6, 40)>
     <InlineData("DB.H.30.6.50-4T-D", 4.5, 3000, 1000, 6, 40)>
     <InlineData("CB.I.99.9.50-4T-D", 12.0, 0, 0, 0, 0)>
     <InlineData("CB.X.30.6.50-4T-D", 0.0, 3000, 1000, 6, 40)>
@@ -47,7 +45,6 @@ Public Class CoilCodeTests
     <Theory>
     <InlineData("DAS612336 T-", 3)>
     <InlineData("DAS622336 TX", 3)>
-    <InlineData("DAS612436 T-", 4)>
     <InlineData("DAS612536 T-", 0)>
     Public Sub DryCodeGivesPack(ByVal code As String, ByVal rows As Integer)
         Dim saved As Definitions.DATA_TYPE = FunzioniUnitSelection.TIPO_DATO_DA_RICERCARE

@@ -86,6 +86,23 @@ Public Class ColdRoomConfigTests
     End Sub
 
     <Fact>
+    Public Sub ColdRoomInputCheckRefusesANonNumericField()
+        Dim form As MainForm = NewMainForm()
+        Try
+            Raise(form.picDim, "Click")
+            form.cmbDimProduct.SelectedIndex = 0
+            form.txtDimWeight.Text = "ten"
+            Dim message As String = "Invalid value for " & form.lblDimWeight.Text
+
+            Assert.Equal({message}, Answering(Sub() Raise(form.picDimTest, "Click")))
+            Assert.Equal({message}, Answering(Sub() Raise(form.picDimGo, "Click")))
+            Assert.False(form.dimResult.Visible)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J17_UserProduct()
         Const name As String = "J17 test product"
         ColdRoomProduct.RemoveProduct(name)

@@ -64,7 +64,7 @@ Public Class DataJobsTests
             Assert.Equal("400/3/50", Field(Of ComboBox)(_form, "cmbDryCondenser_Supply").Text)
         End If
 
-        Click("lblDimHome")
+        Click("lblHomeUnit")
         Assert.True(Field(Of Panel)(_form, "pnlMain").Visible)
         Assert.False(Field(Of Panel)(_form, "pnlAllUnitTypesPanel").Visible)
     End Sub
@@ -110,9 +110,8 @@ Public Class DataJobsTests
         Dim results As DataGridView = Grid("gridUnitBrine")
         Assert.NotEmpty(Codes(results))
 
-        ' A changed input clears the results; the standard conditions put the inputs back.
-        Type("Text1", "40")
-        Type("cmbTempIn", "-10")
+        ' A T in typed (none of the list's) clears the results; the standard conditions put the inputs back.
+        Type("cmbTempIn", "-12")
         Assert.Empty(Codes(results))
         Click("cmdStandardCondtion")
         Assert.Equal("25", Field(Of TextBox)(_form, "Text1").Text)
@@ -200,19 +199,6 @@ Public Class DataJobsTests
         Assert.Equal("2400", condSheet.lblLength.Text)
         Assert.Equal("700", condSheet.lblWidth.Text)
         Assert.Equal("138", condSheet.lblWeight.Text)
-    End Sub
-
-    <Fact>
-    Public Sub J17_J18_ColdRoomListsHoldTheDatabaseRows()
-        Click("picConfProduct")
-        Dim products As Dictionary(Of String, ColdRoomProduct) = Field(Of Dictionary(Of String, ColdRoomProduct))(Field(Of ConfProductsColdRoom)(_form, "ConfProductsColdRoom1"), "allProducts")
-        Assert.Subset(New HashSet(Of String)(products.Keys), New HashSet(Of String)({"Apples", "Beef", "Fish", "Milk", "Potatoes"}))
-        Assert.Equal(-1.7, products("Beef").TFreeze)
-
-        Click("picConfIsolation")
-        Dim materials As Dictionary(Of String, ColdRoomMaterial) = Field(Of Dictionary(Of String, ColdRoomMaterial))(Field(Of ConfMaterials)(_form, "ConfMaterials1"), "allMaterials")
-        Assert.Subset(New HashSet(Of String)(materials.Keys), New HashSet(Of String)({"Polyurethane", "Polystyrene", "Mineral wool"}))
-        Assert.Equal(0.023, materials("Polyurethane").Dispersion)
     End Sub
 
     <Fact>

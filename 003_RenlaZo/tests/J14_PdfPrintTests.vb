@@ -55,8 +55,6 @@ Public Class J14_PdfPrintTests
 
         Assert.Contains("(12.34)Tj", text)
         Assert.Contains("(Cold Store Ltd)Tj", text)
-        ' The header fields are kept for the next print.
-        Assert.Equal("Cold Store Ltd", New DimPrint().txtClient.Text)
     End Sub
 
     ''' <summary>

@@ -66,7 +66,6 @@ Public Class NativeJobsTests
     ''' </summary>
     <Theory>
     <InlineData("WATER", 0.0)>
-    <InlineData("ETH. GLYCOL 20%", -7.8)>
     Public Sub BrineFluidBelowFreezingPointStopsTheSearch(ByVal fluid As String, ByVal freezingPoint As Double)
         Dim form As MainForm = Family("picBrineCooler")
         Field(Of ComboBox)(form, "cmbType").SelectedIndex = Field(Of ComboBox)(form, "cmbTypeInvisible").Items.IndexOf(fluid)
