@@ -650,7 +650,7 @@ namespace RegistrationControl
 			this.lblReg.Font = new System.Drawing.Font("Verdana", 12F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, ((System.Byte)(0)));
 			this.lblReg.Location = new System.Drawing.Point(4, 46);
 			this.lblReg.Name = "lblReg";
-			this.lblReg.Size = new System.Drawing.Size(449, 17);
+			this.lblReg.Size = new System.Drawing.Size(449, 19);
 			this.lblReg.TabIndex = 1;
 			this.lblReg.Text = "REGISTRATION NEEDED";
 			this.lblReg.TextAlign = System.Drawing.ContentAlignment.MiddleCenter;
@@ -847,7 +847,7 @@ namespace RegistrationControl
 			this.label4.Font = new System.Drawing.Font("Verdana", 12F, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, ((System.Byte)(0)));
 			this.label4.Location = new System.Drawing.Point(4, 46);
 			this.label4.Name = "label4";
-			this.label4.Size = new System.Drawing.Size(449, 17);
+			this.label4.Size = new System.Drawing.Size(449, 19);
 			this.label4.TabIndex = 1;
 			this.label4.Text = "SOFTWARE AND PRIVACY TERMS";
 			this.label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter;

@@ -437,7 +437,7 @@ Partial Class DimResult
         Me.lblTotalPower.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTotalPower.Location = New System.Drawing.Point(600, 360)
         Me.lblTotalPower.Name = "lblTotalPower"
-        Me.lblTotalPower.Size = New System.Drawing.Size(100, 13)
+        Me.lblTotalPower.Size = New System.Drawing.Size(100, 16)
         Me.lblTotalPower.TabIndex = 232
         Me.lblTotalPower.Text = "-"
         '

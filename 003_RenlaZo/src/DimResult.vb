@@ -80,7 +80,7 @@ Public Class DimResult
         lblHFinal.Text = HFinish.ToString("N2")
         lblTimeCooling.Text = TimeCooling.ToString("N2")
         lblPeople.Text = People.ToString("N2")
-        lblCovenant.Text = PeopleLoss.ToString("N2")
+        lblCovenant.Text = DissipationForPeople.ToString("N2")
         lblTExt.Text = TOut.ToString("N2")
         lblWidth.Text = WidthCell.ToString("N2")
         lblHeight.Text = HeightCell.ToString("N2")
@@ -172,8 +172,8 @@ Public Class DimResult
             WriteOnTextBox(txtInputLeft, txtInputRight, inputValues, colsNrLeft)
 
             'Se escriben las dos columnas de los datos de salida
-            txtOutputLeft.Text += Label60.Text + vbNewLine
-            txtOutputRight.Text += vbNewLine
+            txtOutputLeft.Text = Label60.Text + vbNewLine
+            txtOutputRight.Text = vbNewLine
             ' With 16 output entries, Floor(16 / 2) + 2 = 10 go left and 6 go right.
             colsNrLeft = Math.Floor(outputValues.Length / 2) + 2
             WriteOnTextBox(txtOutputLeft, txtOutputRight, outputValues, colsNrLeft)

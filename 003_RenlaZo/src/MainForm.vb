@@ -90,7 +90,7 @@ Partial Public Class MainForm
     Dim _UMIDITA2OUT As Double
 
     Dim tolerance As Double = 0.9
-    Dim CERCA As Boolean
+    Dim CERCA As Boolean = True
 
     ''' <summary>
     ''' An OleDbDataReader keeps its connection busy until it is closed. If MyRecord and

@@ -79,6 +79,7 @@ Public Class ColdRoomConfigTests
             Assert.Equal(0.62.ToString("N2"), res.lblWallsLoss.Text)
             Assert.Equal(0.2.ToString("N2"), res.lblLightLoss.Text)
             Assert.Equal(0.6.ToString("N2"), res.lblPeopleLoss.Text)
+            Assert.Equal(300.0.ToString("N2"), res.lblCovenant.Text)
             Assert.Equal((energy / 86400 + 0.6204 + 0.2 + 0.6).ToString("N2"), res.lblTotalPower.Text)
         Finally
             form.Close()

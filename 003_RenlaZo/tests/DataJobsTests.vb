@@ -149,6 +149,16 @@ Public Class DataJobsTests
     End Sub
 
     <Fact>
+    Public Sub J11_PickBeforeAnyGo()
+        Click("picUnitCoolers")
+        ' Loading the family starts no search; a model picked then is computed at once.
+        Assert.Empty(Codes(Grid("gridUnitBrine")))
+        Dim units As ComboBox = Field(Of ComboBox)(_form, "cmbSelectedUnit")
+        units.SelectedIndex = units.Items.IndexOf("CCEN44503A28-4T-D")
+        Assert.Equal({"CCEN44503A28-4T-D"}, Codes(Grid("gridUnitBrine")))
+    End Sub
+
+    <Fact>
     Public Sub J12_SearchModelByName()
         Click("picUnitCoolers")
         ' The user types part of a name in the search dialog (any case) and confirms with Enter.

@@ -60,6 +60,19 @@ Public Class NativeJobsTests
     End Sub
 
     ''' <summary>
+    ''' A fluid outlet equal to the inlet gives the engine no rating (no flow carries the heat): each
+    ''' model is dropped through the engine's failure code, and the search ends (J7).
+    ''' </summary>
+    <Fact>
+    Public Sub J7_OutletEqualToInletListsNoModel()
+        Dim form As MainForm = Family("picBrineCooler")
+        Field(Of TextBox)(form, "txtTempOut").Text = Field(Of TextBox)(form, "txtTemp").Text
+        Go(form)
+        Assert.Equal(0, Field(Of DataGridView)(form, "gridUnitBrine").Rows.Count)
+        form.Close()
+    End Sub
+
+    ''' <summary>
     ''' A fluid inlet (default -8 °C) below the fluid's freezing point (FHCProperties' tc) stops the
     ''' brine search with its message; the default glycol (ETH. GLYCOL 30 %, -14.1 °C) lets it through
     ''' (J7).

@@ -22,7 +22,8 @@
  *   fluid velocity = Vf / (circuits * tube section); pressure drop by Darcy over one circuit's
  *   length (length * rows * tubes per row / circuits), so it falls as the circuits rise.
  * The code string (malloc'd) reads "<circuits>C <n>x<header mm> <rows>R"; the fluid name is
- * malloc'd too. Returns 0.
+ * malloc'd too. Returns 0; where the inputs give no finite rating (no pack face, no air flow,
+ * outlet temperature equal to the inlet) it returns 1 and writes no output.
  *
  * FHCProperties: properties of water (fluid 1; 0 too), ethylene glycol (2) or propylene glycol
  * (3) at concentration n (%) and temperature t: den kg/m3, cp J/kgK, lambda W/mK, mu Pa s,
@@ -202,6 +203,8 @@ int DLLv7(
     re = den * vFluid * TUBE_INNER_D / mu;
     friction = re < 2300 ? 64.0 / re : 0.316 / pow(re, 0.25);
     dp = friction * circuitLength / TUBE_INNER_D * den * vFluid * vFluid / 2.0;
+    if (!isfinite(q) || !isfinite(flow) || !isfinite(dp))
+        return 1;
 
     /* header: smallest standard size keeping the fluid under 1.5 m/s, doubled when none does */
     for (;;) {
