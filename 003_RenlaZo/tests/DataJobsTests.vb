@@ -215,15 +215,28 @@ Public Class DataJobsTests
     Public Sub J20_Translation()
         Click("lblConf")
         Dim country As ComboBox = Field(Of ComboBox)(_form, "cmbPaese")
+        Dim print As ComboBox = Field(Of ComboBox)(_form, "cmbLinguaStampa")
+        Dim printWas As String = print.Text
         Try
             country.Text = "Deutsch"
+            print.Text = "Deutsch"
             Click("picOkLang")
             Assert.Equal("Luftkühler", Field(Of Label)(_form, "lblUnitCoolers").Text)
             Assert.Equal("Verflüssiger", Field(Of Label)(_form, "lblCondensers").Text)
+
+            ' The data sheet and its PDF come in the print language.
+            Click("picUnitCoolers")
+            Click("picGo")
+            Grid("gridUnitBrine").Rows(0).Selected = True
+            Click("picPrint")
+            Dim sheet As UnitResult = Field(Of UnitResult)(_form, "unitResult")
+            Assert.Equal("Wurfweite (m)", sheet.lblCondAltitude.Text)
+            Assert.Contains("(ROHRE)Tj", PrintAndRead(sheet, ""))
         Finally
             ' The choice is kept in Conf.mdb: put English back for the other tests.
             Click("lblConf")
             country.Text = "English"
+            print.Text = printWas
             Click("picOkLang")
         End Try
         Assert.Equal("Unit Coolers", Field(Of Label)(_form, "lblUnitCoolers").Text)

@@ -1,4 +1,7 @@
+Imports System.IO
 Imports System.Reflection
+Imports System.Text
+Imports iTextSharp.text.pdf
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -55,6 +58,34 @@ Public Module TestEnvironment
             closer.Dispose()
         End Try
         Return messages
+    End Function
+
+    ''' <summary>
+    ''' Clicks the print of result, then the print of the DimPrint laid over it, and returns the
+    ''' text of every page of the PDF written (the fonts fall back to the standard Helvetica, so the
+    ''' content streams hold the strings as written); the PDF is deleted.
+    ''' </summary>
+    Public Function PrintAndRead(ByVal result As Control, ByVal client As String) As String
+        ' The program runs from its own folder: PrintFunctions finds its header logo (REbmp)
+        ' against the working directory.
+        Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory)
+        Dim pdfsBefore As New HashSet(Of String)(Directory.GetFiles(Path.GetTempPath(), "*.pdf"))
+        Raise(Field(Of PictureBox)(result, "picPrint"), "Click")
+        Dim print As DimPrint = Field(Of DimPrint)(result, "print")
+        print.txtClient.Text = client
+        Answering(Sub() Raise(print.picPrint, "Click"))
+
+        Dim pdf As String = Directory.GetFiles(Path.GetTempPath(), "*.pdf").Single(Function(p) Not pdfsBefore.Contains(p))
+        Dim reader As New PdfReader(pdf)
+        Dim text As New StringBuilder
+        For page As Integer = 1 To reader.NumberOfPages
+            text.Append(Encoding.ASCII.GetString(reader.GetPageContent(page)))
+        Next
+        reader.Close()
+        File.Delete(pdf)
+        ' GetTempFileName made the empty .tmp file whose name the PDF extends.
+        File.Delete(pdf.Substring(0, pdf.Length - ".pdf".Length))
+        Return text.ToString()
     End Function
 
     ''' <summary>
