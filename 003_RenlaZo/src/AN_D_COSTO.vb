@@ -23,6 +23,7 @@ Public Class AN_D_COSTO
 		End If
 
 		SERIE = DbDataFunctions.GetString("SERIE", reader)
+		P_RED_V = DbDataFunctions.GetDouble("P_RED_V", reader)
 		S_LNG = DbDataFunctions.GetDouble("S_LNG", reader)
 		S_LRG = DbDataFunctions.GetDouble("S_LRG", reader)
 		S_ALT = DbDataFunctions.GetDouble("S_ALT", reader)
