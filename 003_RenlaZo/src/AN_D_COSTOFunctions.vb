@@ -23,18 +23,21 @@ Public Class AN_D_COSTOFunctions
 
 			Dim command As OleDbCommand = New OleDbCommand("SELECT * FROM AN_D_COSTO", Database.GetSingleDBConnection(dataType))
 			Dim reader As OleDb.OleDbDataReader = command.ExecuteReader
+			Try
 
-			While reader.Read
-				If dataType = Definitions.DATA_TYPE.DRY Then
-					listDryAN_D_COSTO.Add(New AN_D_COSTO(reader))
+				While reader.Read
+					If dataType = Definitions.DATA_TYPE.DRY Then
+						listDryAN_D_COSTO.Add(New AN_D_COSTO(reader))
 
-				ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
-					listCondensersAN_D_COSTO.Add(New AN_D_COSTO(reader))
+					ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
+						listCondensersAN_D_COSTO.Add(New AN_D_COSTO(reader))
 
-				End If
-			End While
+					End If
+				End While
 
-			reader.Close()
+			Finally
+				reader.Close()
+			End Try
 			reader = Nothing
 
 			command = Nothing
