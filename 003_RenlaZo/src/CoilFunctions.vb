@@ -23,14 +23,17 @@ Public Class CoilFunctions
             Dim cn As OleDb.OleDbConnection = Database.GetSingleDBConnection(dataType)
             Dim cm As OleDb.OleDbCommand = New OleDb.OleDbCommand("SELECT * FROM BATTERIE", cn)
             Dim dr As OleDb.OleDbDataReader = cm.ExecuteReader()
-            While dr.Read()
-                If dataType = Definitions.DATA_TYPE.BRINE Then
-                    listBrineCoils.Add(New Coil(dr, False))
-                ElseIf dataType = Definitions.DATA_TYPE.UNIT Then
-                    listUniCoils.Add(New Coil(dr, True))
-                End If
-            End While
-            dr.Close()
+            Try
+                While dr.Read()
+                    If dataType = Definitions.DATA_TYPE.BRINE Then
+                        listBrineCoils.Add(New Coil(dr, False))
+                    ElseIf dataType = Definitions.DATA_TYPE.UNIT Then
+                        listUniCoils.Add(New Coil(dr, True))
+                    End If
+                End While
+            Finally
+                dr.Close()
+            End Try
             dr = Nothing
             cm = Nothing
         Catch ex As Exception
@@ -44,9 +47,9 @@ Public Class CoilFunctions
     Private Shared Function NotFiltered(ByVal item As Coil, ByVal obsoleti As MainForm.OBSOLETI_MODE) As Boolean
         Select Case obsoleti
             Case MainForm.OBSOLETI_MODE.ACTUAL
-                Return item.OBSOLETO Is Nothing Or Not item.OBSOLETO.Equals("S", StringComparison.InvariantCultureIgnoreCase)
+                Return item.OBSOLETO Is Nothing OrElse Not item.OBSOLETO.Equals("S", StringComparison.InvariantCultureIgnoreCase)
             Case MainForm.OBSOLETI_MODE.OBSOLETE
-                Return Not item.OBSOLETO Is Nothing And item.OBSOLETO.Equals("S", StringComparison.InvariantCultureIgnoreCase)
+                Return Not item.OBSOLETO Is Nothing AndAlso item.OBSOLETO.Equals("S", StringComparison.InvariantCultureIgnoreCase)
             Case MainForm.OBSOLETI_MODE.NONE
                 Return False
         End Select
