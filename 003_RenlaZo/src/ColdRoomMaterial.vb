@@ -37,12 +37,15 @@ Public Class ColdRoomMaterial
             ' Legge i materiali definiti dall'utente
             For Each filePath As String In System.IO.Directory.GetFiles(materialsDirectory)
                 Dim SR As New System.IO.StreamReader(filePath)
-                record(0) = SR.ReadLine()
-                ' Solo per verifica che sia un double
-                record(1) = CStr(CDbl(SR.ReadLine()))
-                Dim item As New ColdRoomMaterial(record(0), CDbl(record(1)), record(0))
-                dict.Add(record(0), item)
-                SR.Close() : SR = Nothing
+                Try
+                    record(0) = SR.ReadLine()
+                    ' Solo per verifica che sia un double
+                    record(1) = CStr(CDbl(SR.ReadLine()))
+                    Dim item As New ColdRoomMaterial(record(0), CDbl(record(1)), record(0))
+                    dict.Add(record(0), item)
+                Finally
+                    SR.Close() : SR = Nothing
+                End Try
             Next
         Catch ex As Exception
         End Try
