@@ -41,7 +41,7 @@ Public Class ColdRoomProduct
 
         Try
             Dim directory As String = GetColdRoomProductsDirectory()
-            ' temp(6) is never filled, so user products get ProductToPrint = Nothing.
+            ' temp(6) repeats the name read from the file, so user products print under that name.
             Dim temp(6) As String 'product,tfreeze,sh up, sh eq,sh down, respiration, product name to print
             Dim filename As String
             Dim sr As StreamReader
@@ -49,17 +49,21 @@ Public Class ColdRoomProduct
             Dim filenames() As String = IO.Directory.GetFiles(directory)
             For Each filename In filenames
                 sr = New StreamReader(filename)
-                temp(0) = sr.ReadLine
-                ' CDbl parses with the current culture, as Double.ToString does on write. A file
-                ' written under a different decimal separator fails here or is misread.
-                temp(1) = CDbl(sr.ReadLine)
-                temp(2) = CDbl(sr.ReadLine)
-                temp(3) = CDbl(sr.ReadLine)
-                temp(4) = CDbl(sr.ReadLine)
-                temp(5) = CDbl(sr.ReadLine)
-                p = New ColdRoomProduct(temp(0), CDbl(temp(1)), CDbl(temp(2)), CDbl(temp(3)), CDbl(temp(4)), CDbl(temp(5)), temp(6))
-                dict.Add(temp(0), p)
-                sr.Close()
+                Try
+                    temp(0) = sr.ReadLine
+                    temp(6) = temp(0)
+                    ' CDbl parses with the current culture, as Double.ToString does on write. A file
+                    ' written under a different decimal separator fails here or is misread.
+                    temp(1) = CDbl(sr.ReadLine)
+                    temp(2) = CDbl(sr.ReadLine)
+                    temp(3) = CDbl(sr.ReadLine)
+                    temp(4) = CDbl(sr.ReadLine)
+                    temp(5) = CDbl(sr.ReadLine)
+                    p = New ColdRoomProduct(temp(0), CDbl(temp(1)), CDbl(temp(2)), CDbl(temp(3)), CDbl(temp(4)), CDbl(temp(5)), temp(6))
+                    dict.Add(temp(0), p)
+                Finally
+                    sr.Close()
+                End Try
                 sr = Nothing
             Next
         Catch ex As Exception
