@@ -52,6 +52,18 @@ Public Class Database
         Catch ex As Exception
 
         End Try
+        Try
+            ConfDBConnection.Close()
+            ConfDBConnection = Nothing
+        Catch ex As Exception
+
+        End Try
+        Try
+            DimDBConnection.Close()
+            DimDBConnection = Nothing
+        Catch ex As Exception
+
+        End Try
 
     End Sub
 
