@@ -22,8 +22,7 @@ Public Class DryCondenserDataFunctions
         Try
 
             ' The empty list is assigned before the query runs. If the load fails, the cache
-            ' stays empty or partial and, no longer being Nothing, is not reloaded by the
-            ' lookups.
+            ' is set back to Nothing so that the next lookup loads it again.
             If dataType = Definitions.DATA_TYPE.DRY Then
                 listDry = New List(Of DryCondenserData)
             ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
@@ -44,20 +43,23 @@ Public Class DryCondenserDataFunctions
             cmd = New OleDbCommand(sql, Database.GetSingleDBConnection(dataType))
             Dim reader As OleDbDataReader = cmd.ExecuteReader
 
-            While reader.Read
-                If dataType = Definitions.DATA_TYPE.DRY Then
-                    listDry.Add(New DryCondenserData(reader))
-                ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
-                    listCondensers.Add(New DryCondenserData(reader))
-                End If
-            End While
-
-            reader.Close()
+            Try
+                While reader.Read
+                    If dataType = Definitions.DATA_TYPE.DRY Then
+                        listDry.Add(New DryCondenserData(reader))
+                    ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
+                        listCondensers.Add(New DryCondenserData(reader))
+                    End If
+                End While
+            Finally
+                reader.Close()
+            End Try
             reader = Nothing
             cmd = Nothing
 
         Catch ex As Exception
-
+            If dataType = Definitions.DATA_TYPE.DRY Then listDry = Nothing
+            If dataType = Definitions.DATA_TYPE.CONDENSER Then listCondensers = Nothing
         End Try
 
     End Sub
