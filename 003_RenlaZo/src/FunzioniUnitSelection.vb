@@ -141,56 +141,59 @@ Module FunzioniUnitSelection
         ' Packaging is looked up by chars 6-10 of the code followed by the literal "xx".
         CMD_Imballi.Parameters.AddWithValue("@CODICE", Mid(TIPO_BATTERIA, 6, 5) & "xx")
 
-        If COSA = "IMBALLO" Then
-            Q_RISPOSTA = CMD_Imballi.ExecuteReader
-            ' The result of Read is not checked, so when no row matches, the field access below
-            ' throws and the exception leaves the function.
-            Q_RISPOSTA.Read()
-            ' The package size is returned as "length x width x height" from the outer dimensions.
-            RISPOSTA = Q_RISPOSTA("LUNG_EST") & "x" & Q_RISPOSTA("LARG_EST") & "x" & Q_RISPOSTA("ALT_EST")
-
-        ElseIf COSA = "PESO_IMBALLO" Then
-            Q_RISPOSTA = CMD_Imballi.ExecuteReader
-            Q_RISPOSTA.Read()
-            RISPOSTA = Q_RISPOSTA("MASSA")
-
-        ElseIf COSA = "PESO_BATTERIA" Then
-            Q_RISPOSTA = CMD_Batteria.ExecuteReader
-            Q_RISPOSTA.Read()
-            RISPOSTA = Q_RISPOSTA("MASSA")
-
-        ElseIf COSA = "PESO_MOTORI" Then
-            Q_RISPOSTA = CMD_Motori.ExecuteReader
-            Q_RISPOSTA.Read()
-            ' Motor mass times motor count, for example 12.5 * 3 = 37.5. It is stored into a
-            ' String with the current culture's decimal separator.
-            RISPOSTA = (Q_RISPOSTA("MASSA_MOTORE") * Q_RISPOSTA("MOTORI"))
-
-
-        ElseIf COSA = "PESO_RESISTENZE" Or COSA = "PESO_RESISTENZE+" Then
-            Q_RISPOSTA = CMD_Motori.ExecuteReader
-            Q_RISPOSTA.Read()
-            NUM_RESISTENZE = Q_RISPOSTA("RESISTENZE")
-            If COSA = "PESO_RESISTENZE+" Then
-                NUM_RESISTENZE = Q_RISPOSTA("RESISTENZE+")
-            End If
-            ' The first reader is closed before the second command runs on the same connection,
-            ' because a connection serves only one open reader at a time.
-            Q_RISPOSTA.Close()
-            Q_RISPOSTA = Nothing
-            Q_RISPOSTA = CMD_Batteria.ExecuteReader
-            Q_RISPOSTA.Read()
-            ' Heater weight is the count times chars 21-24 of Codice_Fornitore times 0.0002: 4
-            ' heaters with "1500" give 4 * 1500 * 0.0002 = 1.2. If those chars are not numeric,
-            ' Val returns 0 and so does the weight.
-            RISPOSTA = NUM_RESISTENZE * Val(Mid(Q_RISPOSTA("Codice_Fornitore"), 21, 4)) * 0.0002
-        End If
-        ' For an unrecognised COSA no reader is opened. Close then fails on Nothing and the error
-        ' is swallowed here, so the function returns Nothing.
         Try
-            Q_RISPOSTA.Close()
-            Q_RISPOSTA = Nothing
-        Catch ex As Exception
+            If COSA = "IMBALLO" Then
+                Q_RISPOSTA = CMD_Imballi.ExecuteReader
+                ' The result of Read is not checked, so when no row matches, the field access below
+                ' throws and the exception leaves the function.
+                Q_RISPOSTA.Read()
+                ' The package size is returned as "length x width x height" from the outer dimensions.
+                RISPOSTA = Q_RISPOSTA("LUNG_EST") & "x" & Q_RISPOSTA("LARG_EST") & "x" & Q_RISPOSTA("ALT_EST")
+
+            ElseIf COSA = "PESO_IMBALLO" Then
+                Q_RISPOSTA = CMD_Imballi.ExecuteReader
+                Q_RISPOSTA.Read()
+                RISPOSTA = Q_RISPOSTA("MASSA")
+
+            ElseIf COSA = "PESO_BATTERIA" Then
+                Q_RISPOSTA = CMD_Batteria.ExecuteReader
+                Q_RISPOSTA.Read()
+                RISPOSTA = Q_RISPOSTA("MASSA")
+
+            ElseIf COSA = "PESO_MOTORI" Then
+                Q_RISPOSTA = CMD_Motori.ExecuteReader
+                Q_RISPOSTA.Read()
+                ' Motor mass times motor count, for example 12.5 * 3 = 37.5. It is stored into a
+                ' String with the current culture's decimal separator.
+                RISPOSTA = (Q_RISPOSTA("MASSA_MOTORE") * Q_RISPOSTA("MOTORI"))
+
+
+            ElseIf COSA = "PESO_RESISTENZE" Or COSA = "PESO_RESISTENZE+" Then
+                Q_RISPOSTA = CMD_Motori.ExecuteReader
+                Q_RISPOSTA.Read()
+                NUM_RESISTENZE = Q_RISPOSTA("RESISTENZE")
+                If COSA = "PESO_RESISTENZE+" Then
+                    NUM_RESISTENZE = Q_RISPOSTA("RESISTENZE+")
+                End If
+                ' The first reader is closed before the second command runs on the same connection,
+                ' because a connection serves only one open reader at a time.
+                Q_RISPOSTA.Close()
+                Q_RISPOSTA = Nothing
+                Q_RISPOSTA = CMD_Batteria.ExecuteReader
+                Q_RISPOSTA.Read()
+                ' Heater weight is the count times chars 21-24 of Codice_Fornitore times 0.0002: 4
+                ' heaters with "1500" give 4 * 1500 * 0.0002 = 1.2. If those chars are not numeric,
+                ' Val returns 0 and so does the weight.
+                RISPOSTA = NUM_RESISTENZE * Val(Mid(Q_RISPOSTA("Codice_Fornitore"), 21, 4)) * 0.0002
+            End If
+        Finally
+            ' For an unrecognised COSA no reader is opened. Close then fails on Nothing and the error
+            ' is swallowed here, so the function returns Nothing.
+            Try
+                Q_RISPOSTA.Close()
+                Q_RISPOSTA = Nothing
+            Catch ex As Exception
+            End Try
         End Try
         Return (RISPOSTA)
     End Function
@@ -357,24 +360,27 @@ Module FunzioniUnitSelection
             ' Stops at the first row whose rounded power equals POT, using POT_W for "D" codes and
             ' POT_C otherwise. If no row matches, the reader ends past the last row and reading RR
             ' below throws.
-            While Q_RISPOSTA.Read
-                If Left(TIPO_B, 1) = "D" Then
-                    If Math.Round(Q_RISPOSTA("POT_W"), 0) = POT Then
-                        Exit While
+            Try
+                While Q_RISPOSTA.Read
+                    If Left(TIPO_B, 1) = "D" Then
+                        If Math.Round(Q_RISPOSTA("POT_W"), 0) = POT Then
+                            Exit While
+                        End If
+                    Else
+                        If Math.Round(Q_RISPOSTA("POT_C"), 0) = POT Then
+                            Exit While
+                        End If
                     End If
-                Else
-                    If Math.Round(Q_RISPOSTA("POT_C"), 0) = POT Then
-                        Exit While
-                    End If
-                End If
-            End While
+                End While
 
-            If Left(TIPO_B, 1) = "D" Then
-                Codicer = TEMP_CODICE & Q_RISPOSTA("RR") & "3" & TEMP_POLI & Right(TIPO_B, 2)
-            Else
-                Codicer = TEMP_CODICE & Q_RISPOSTA("RR") & "2" & TEMP_POLI & Right(TIPO_B, 2)
-            End If
-            Q_RISPOSTA.Close()
+                If Left(TIPO_B, 1) = "D" Then
+                    Codicer = TEMP_CODICE & Q_RISPOSTA("RR") & "3" & TEMP_POLI & Right(TIPO_B, 2)
+                Else
+                    Codicer = TEMP_CODICE & Q_RISPOSTA("RR") & "2" & TEMP_POLI & Right(TIPO_B, 2)
+                End If
+            Finally
+                Q_RISPOSTA.Close()
+            End Try
             Q_RISPOSTA = Nothing
         Else
             Dim POLI, SERIE, ATTACCHI, D_C, MOTORI, TIPOL_MOT_COMP, CFG As String
