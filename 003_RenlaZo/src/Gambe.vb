@@ -19,7 +19,7 @@ Public Class Gambe
         N_GAMBE_ANG = DbDataFunctions.GetInt("N_GAMBE_ANG", reader)
         N_GAMBE_CEN = DbDataFunctions.GetInt("N_GAMBE_CEN", reader)
         N_ASSI = DbDataFunctions.GetInt("N_ASSI", reader)
-        CI = DbDataFunctions.GetInt("CI", reader)
+        CI = DbDataFunctions.GetDouble("CI", reader)
         LISTINO = DbDataFunctions.GetInt("LISTINO", reader)
     End Sub
 End Class
@@ -32,8 +32,8 @@ Public Class GambeFunctions
     Private Shared listCondensers As List(Of Gambe) = Nothing
 
     ''' <summary>
-    ''' Types other than DRY and CONDENSER load nothing. The list is created before the query, so a
-    ''' failed load leaves it empty rather than Nothing. Errors are swallowed.
+    ''' Types other than DRY and CONDENSER load nothing. A failed load sets the list back to Nothing,
+    ''' so the next GetList loads it again. Errors are swallowed.
     ''' </summary>
     Public Shared Sub Init(ByVal dataType As Definitions.DATA_TYPE)
         Try
@@ -64,6 +64,8 @@ Public Class GambeFunctions
 
             command = Nothing
         Catch ex As Exception
+            If dataType = Definitions.DATA_TYPE.DRY Then listDry = Nothing
+            If dataType = Definitions.DATA_TYPE.CONDENSER Then listCondensers = Nothing
         End Try
     End Sub
 
@@ -78,8 +80,6 @@ Public Class GambeFunctions
             Dim item As Gambe
             Dim list As List(Of Gambe) = Nothing
             If dataType = Definitions.DATA_TYPE.DRY Then
-                ' Init runs at most once per type, because even a failed load leaves a non-Nothing
-                ' list.
                 If listDry Is Nothing Then Init(dataType)
                 For Each item In listDry
                     outList.Add(item)
