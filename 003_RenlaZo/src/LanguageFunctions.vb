@@ -15,8 +15,8 @@ Public Class LanguageFunctions
             If LangDBConnection Is Nothing Then
                 ' Language.mdb is read from the executable's folder.
                 LangDBConnection = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + System.Windows.Forms.Application.StartupPath + "\Language.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD")
-                LangDBConnection.Open()
             End If
+            If LangDBConnection.State = System.Data.ConnectionState.Closed Then LangDBConnection.Open()
 
             Dim commandTmp As System.Data.OleDb.OleDbCommand
             commandTmp = New System.Data.OleDb.OleDbCommand("SELECT * FROM [LANGUAGE]", LangDBConnection)
@@ -53,9 +53,8 @@ Public Class LanguageFunctions
             If languageIdx = 2 Then Return out
 
             For Each t As Language In listTranslations
-                ' A row with no English word throws here, which ends the search and returns the
-                ' English text.
-                If t.Word(1).ToLower = englishString.ToLower Then
+                ' A row with no English word is skipped.
+                If t.Word(1) IsNot Nothing AndAlso t.Word(1).ToLower = englishString.ToLower Then
                     ' word matched
 
                     If context Is Nothing Then

@@ -45,6 +45,12 @@ Namespace Global.System.Data.OleDb
             Inner.Close()
         End Sub
 
+        Public ReadOnly Property State As ConnectionState
+            Get
+                Return Inner.State
+            End Get
+        End Property
+
     End Class
 
     ''' <summary>
