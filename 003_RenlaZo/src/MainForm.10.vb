@@ -199,6 +199,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub SetTextValuesDictionary(DATA_TYPE As DATA_TYPE, Controlli As Control.ControlCollection)
+        Dim prevAvvio As Boolean = AVVIO
         AVVIO = True
         Dim _key As String = DATA_TYPE.ToString
 
@@ -258,7 +259,7 @@ Partial Public Class MainForm
                 End If
             End If
         Next
-        AVVIO = False
+        AVVIO = prevAvvio
     End Sub
 
     Private Sub SetSelectedUnitDictionary(DATA_TYPE As DATA_TYPE)
@@ -714,7 +715,7 @@ Partial Public Class MainForm
         ' Only the first row is read, and the reader is left past it.
         dr.Read()
         Dim PREZZO As Object = dr.Item(field)
-        If PREZZO Is Nothing Then Return "Not found"
+        If PREZZO Is Nothing OrElse IsDBNull(PREZZO) Then Return "Not found"
         Dim p As Double = CDbl(PREZZO) * multiplier
         ManagePrice(p)
         ' The running total receives exactly the p that is returned as text; on "Not found" it is
@@ -770,6 +771,7 @@ Partial Public Class MainForm
         ' Nothing means the search was closed without a choice. Setting Text selects the matching
         ' list entry.
         If Not _frmSearch.result Is Nothing Then cmbSelectedUnit.Text = _frmSearch.result
+        _frmSearch.Dispose()
 
     End Sub
 
