@@ -418,6 +418,7 @@ Partial Public Class MainForm
         dpi_y = GetDeviceCaps(hdc, LOGPIXELSY)
 
         DPI.ReleaseHdc(hdc)
+        DPI.Dispose()
 
         PIXEL_X__RELEASE = Int(CStr(dpi_x))
         PIXEL_Y__RELEASE = Int(CStr(dpi_y))
