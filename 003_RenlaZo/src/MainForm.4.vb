@@ -9,6 +9,8 @@ Partial Public Class MainForm
 
 #Region "NOISE FIELDS"
 
+    Private _decibelSavedItem As DryCondenserData
+
 #End Region
 
     ''' <summary>
@@ -420,15 +422,16 @@ Partial Public Class MainForm
 
         'It checks if the serie of the condenser is the same as the previous. If it is, it does not search the database for the physical measures.
         serie = selectedItem.SERIE
-        ' Dimensions are cached by SERIE alone. Every later unit with the same SERIE gets the
-        ' length, height and width of the first unit looked up.
-        If serie = _decibelSavedSerie Then
+        ' Dimensions are cached for the last unit looked up. They are reused only when the same
+        ' unit, with the same SERIE, is evaluated again.
+        If serie = _decibelSavedSerie AndAlso Object.ReferenceEquals(selectedItem, _decibelSavedItem) Then
             length = _decibelSavedLength
             height = _decibelSavedHeight
             width = _decibelSavedWidth
         Else
             CERCA_DIMR(selectedItem, length, width, height, nrUnit)
             _decibelSavedSerie = serie
+            _decibelSavedItem = selectedItem
             _decibelSavedLength = length
             _decibelSavedHeight = height
             _decibelSavedWidth = width
