@@ -34,6 +34,7 @@ Partial Public Class MainForm
                 If TIPO_DATO_DA_RICERCARE = DATA_TYPE.UNIT Then
                     'DAI DELTA TEMP. PER LA FILTERAZIONE
                     value = RICAVA_VALORE(cmbDeltaT.Text)
+                    DT_EFFETTIVO = value
                 Else
                     'DAI DELTA T PER LA FILTERAZIONE
                     value = RICAVA_VALORE(cmbTempIn.Text, myValueCheck) - RICAVA_VALORE(txtTemp.Text, myValueCheck)
@@ -153,7 +154,7 @@ Partial Public Class MainForm
                 ' otherwise the search stops.
                 DT = RICAVA_VALORE(txtTemp.Text) - RICAVA_VALORE(txtTempAirIn.Text)
                 If DT <= 0 Then
-                    If TIPO_DATO_DA_RICERCARE = DATA_TYPE.BRINE Then
+                    If TIPO_DATO_DA_RICERCARE = DATA_TYPE.DRY Then
                         MsgBox("Attention Temp.AIR > Temp.IN Glycol")
                     Else
                         MsgBox("Attention Temp.IN > Cond.Temp.")
@@ -444,13 +445,14 @@ Partial Public Class MainForm
                 SQL_COMAND.Parameters.AddWithValue("@SERIE", If(selectedItem.SERIE, ""))
                 SQL_COMAND.Parameters.AddWithValue("@ROWS", selectedItem.RR)
                 MyRecordSQL = SQL_COMAND.ExecuteReader
-                MyRecordSQL.Read()
                 PORTATA = 0
 
-                If TURBO = "S" Then
-                    PORTATA = MyRecordSQL("R410A-S")
-                Else
-                    PORTATA = MyRecordSQL("R410A-R")
+                If MyRecordSQL.Read() Then
+                    If TURBO = "S" Then
+                        PORTATA = MyRecordSQL("R410A-S")
+                    Else
+                        PORTATA = MyRecordSQL("R410A-R")
+                    End If
                 End If
 
                 ' The FINS value is per face coil, so it is multiplied by COL×RIGA. Example: 3
