@@ -213,14 +213,15 @@ Partial Public Class MainForm
         End If
         conn2 = New OleDb.OleDbCommand("SELECT * FROM DIMENSIONI WHERE CODICE='" + CODICE & "' AND " + SQLType(BATTERIA) + " ORDER BY " + SQLOrder() + ", CODICE ", Archivio)
         drconn2 = conn2.ExecuteReader()
-        drconn2.Read()
-        B = drconn2.Item("F")
-        H = drconn2.Item("H")
-        L = drconn2.Item("A")
-        C = drconn2.Item("C")
-        C1 = drconn2.Item("C1")
-        casing304 = UnitBrineDefrostAndCasingString(drconn2.Item("CASING304"))
-        casing316 = UnitBrineDefrostAndCasingString(drconn2.Item("CASING316"))
+        If drconn2.Read() Then
+            B = drconn2.Item("F")
+            H = drconn2.Item("H")
+            L = drconn2.Item("A")
+            C = drconn2.Item("C")
+            C1 = drconn2.Item("C1")
+            casing304 = UnitBrineDefrostAndCasingString(drconn2.Item("CASING304"))
+            casing316 = UnitBrineDefrostAndCasingString(drconn2.Item("CASING316"))
+        End If
         drconn2.Close()
         drconn2 = Nothing
         conn2 = Nothing
