@@ -243,7 +243,7 @@ Partial Public Class MainForm
                         TextBox1.Text &= "SF: " & (safetyFactor * 100).ToString("#,##0.##") & "%"
                     End If
                     TextBox1.Text &= ")" & vbCrLf
-                    CapacityTitle = ElectricDefrost & " (kW)"
+                    CapacityTitle = Price_Data & " (kW)"
                     CapacityValue = gridUnitBrine.SelectedRows(0).Cells(3).Value.ToString
                     RecalcCapacityTitle = ActualCapacityTitle & " (kW)"
                     RecalcCapacityValue = CAPACITA_RECALC & " ("
@@ -291,7 +291,7 @@ Partial Public Class MainForm
                 TextBox1.Text = TextBox1.Text & Altitude & GetSpace(LUNG_MASSIMA - Len(Altitude)) & vbTab & get_arrow_value(ARROW_DATA, coil) & vbTab & "m" & vbCrLf
                 AirTitle = Base_Data
                 AirFlowTitle = Qta_Dati & " (m³/h)"
-                AirFlowValue = get_air_value(FAN_DATA, coil)
+                AirFlowValue = get_air_value(FAN_DATA, coil) * BrineUnit_AirFlowRateSupplyCorrection(coil)
                 If TIPO_DATO_DA_RICERCARE = DATA_TYPE.BRINE Then
                     AirTempTitle = DataAriaTIn & "/" & DataAriaTOut & " (°C)"
                     AirTempValue = cmbTempIn.Text & "/" & Math.Round(REcalcAirTOut, 1).ToString
@@ -475,6 +475,7 @@ Partial Public Class MainForm
 
                 ElectricDefrostTitle = ElectricDefrost & " (kW)"
                 ElectricDefrostValue = Math.Round(Xca("ASS_TOT_W") / 1000, 1)
+                Xca.Close()
                 ExchangerTitle = Base_Data
                 FinsTitle = Qta_Dati
                 FinsMaterialTitle = Lung_Dati
@@ -1096,7 +1097,8 @@ Partial Public Class MainForm
                     End If
                     TextBox1.Text &= ")" & vbCrLf
 
-                    CapacityTitle = ElectricDefrost & " (kW)"
+                    Dato_V = Translate("Capacity", printLang)
+                    CapacityTitle = Dato_V & " (kW)"
                     ' The grid capacity (column 3) is a total for all units, so it is divided
                     ' by UnitsCount. For example, 90 kW over 3 units gives 30 kW.
                     CapacityValue = RICAVA_VALORE(gridCondersersDry.SelectedRows(0).Cells(3).Value) / UnitsCount
@@ -1509,6 +1511,7 @@ Partial Public Class MainForm
 
                 If chkCondenserBrineNoFans.Checked Then
                     Dim NoFansPrice As Double = SelectedFan.PRICE * FanA
+                    PriceScalata -= NoFansPrice
                     TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "NO FANS") & vbTab & vbTab & "- " & NoFansPrice & vbTab & "Euro/pz"
                 End If
 
@@ -1524,9 +1527,9 @@ Partial Public Class MainForm
                         ALUPAINT_CmdFins.Parameters.AddWithValue("?", Mid(CODICE_BATTERIA, 2, 1))
                         ALUPAINT_CmdFins.Parameters.AddWithValue("?", Val(Mid(CODICE_BATTERIA, 7, 1)))
                         Dim Xca As OleDbDataReader = ALUPAINT_CmdFins.ExecuteReader
-                        Xca.Read()
 
-                        PriceFinORtoppo = Xca("ALUPAINT") * Val(Mid(CODICE_BATTERIA, 6, 1)) * Val(Mid(CODICE_BATTERIA, 5, 1))
+                        If Xca.Read() Then PriceFinORtoppo = Xca("ALUPAINT") * Val(Mid(CODICE_BATTERIA, 6, 1)) * Val(Mid(CODICE_BATTERIA, 5, 1))
+                        Xca.Close()
 
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "ALUPAINT FINS") & vbTab & vbTab & PriceFinORtoppo & vbTab & "Euro/pz"
                     End If
@@ -1536,9 +1539,9 @@ Partial Public Class MainForm
                         COPPER_CmdFins.Parameters.AddWithValue("?", Mid(CODICE_BATTERIA, 2, 1))
                         COPPER_CmdFins.Parameters.AddWithValue("?", Val(Mid(CODICE_BATTERIA, 7, 1)))
                         Dim Xca As OleDbDataReader = COPPER_CmdFins.ExecuteReader
-                        Xca.Read()
 
-                        PriceFinORtoppo = Xca("COPPER") * Val(Mid(CODICE_BATTERIA, 6, 1)) * Val(Mid(CODICE_BATTERIA, 5, 1))
+                        If Xca.Read() Then PriceFinORtoppo = Xca("COPPER") * Val(Mid(CODICE_BATTERIA, 6, 1)) * Val(Mid(CODICE_BATTERIA, 5, 1))
+                        Xca.Close()
 
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "COPPER FINS") & vbTab & vbTab & PriceFinORtoppo & vbTab & "Euro/pz"
                     End If
@@ -1564,6 +1567,7 @@ Partial Public Class MainForm
                         Dim Xca As OleDbDataReader = FLANGES_CmdFLanges.ExecuteReader
                         EscludiOpzionale = OptionalPriceString("prezzo", Xca, 1, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Flanges (" & TMP_DATA_TYPE & ")") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
 
                     If chkServiceSwitch.Checked Then
@@ -1574,6 +1578,7 @@ Partial Public Class MainForm
                         ' are priced once per unit.
                         EscludiOpzionale = OptionalPriceString("prezzo", Xca, FanA, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Service Switch") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
 
                     If chkOptWiring.Checked Then
@@ -1583,6 +1588,7 @@ Partial Public Class MainForm
                         Dim Xca As OleDbDataReader = WIRING_CmdFins.ExecuteReader
                         EscludiOpzionale = OptionalPriceString("WIRING", Xca, 1, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Wiring") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
                     If chkOptWiringMotorPrecision.Checked Then
                         Dim WIRING_CmdFins As New OleDb.OleDbCommand("SELECT * FROM WIRING WHERE (COL=? AND RIGA=?) ORDER BY RIGA,COL", Archivio)
@@ -1591,6 +1597,7 @@ Partial Public Class MainForm
                         Dim Xca As OleDbDataReader = WIRING_CmdFins.ExecuteReader
                         EscludiOpzionale = OptionalPriceString("WIRING+QE", Xca, 1, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Wiring + MP") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
                     If chkWiringMotorPrecisionBypass.Checked Then
                         Dim WIRING_CmdFins As New OleDb.OleDbCommand("SELECT * FROM WIRING WHERE (COL=? AND RIGA=?) ORDER BY RIGA,COL", Archivio)
@@ -1599,6 +1606,7 @@ Partial Public Class MainForm
                         Dim Xca As OleDbDataReader = WIRING_CmdFins.ExecuteReader
                         EscludiOpzionale = OptionalPriceString("WIRING+QE+BP", Xca, 1, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Wiring + MP + ByPass") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
 
                     If chkOptSpeedController.Checked Then
@@ -1634,6 +1642,7 @@ Partial Public Class MainForm
                         End If
 
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Speed Controller" & StringaAggiunta) & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
                     If chkSpeedControllerBypass.Checked Then
                         ' Same current and phase filter as the speed controller, but it picks
@@ -1642,6 +1651,7 @@ Partial Public Class MainForm
                         Dim Xca As OleDbDataReader = SPEED_CONTROLLER_CmdFans.ExecuteReader
                         EscludiOpzionale = OptionalPriceString("prezzo", Xca, 1, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Speed Controller + Bypass (" & Xca("Ampere") & "A)") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
                     If chkInverter.Checked Then
                         ' Inverter rows use the same current and phase filter, with Tipo 'I'.
@@ -1649,14 +1659,15 @@ Partial Public Class MainForm
                         Dim Xca As OleDbDataReader = INVERTER_CmdFans.ExecuteReader
                         EscludiOpzionale = OptionalPriceString("prezzo", Xca, 1, PriceFinORtoppo)
                         TextBox4.Text = TextBox4.Text & vbCrLf & GetStringToPrint(LUNG_MASSIMA, "Inverter (" & Xca("Ampere") & "A)") & vbTab & vbTab & EscludiOpzionale & vbTab & "Euro/pz"
+                        Xca.Close()
                     End If
 
                     PriceScalata += PriceFinORtoppo
                 End If
 
-                ' A total line is added when options or fins add a price, or when there are
-                ' several units. For example, a per-unit price of 3000 × 3 units = 9000.
-                If PriceFinORtoppo <> 0 Or UnitsCount > 1 Then
+                ' A total line is added when options, fins or the no-fans deduction change the
+                ' per-unit price, or when there are several units. For example, a per-unit price of 3000 × 3 units = 9000.
+                If PriceScalata <> RICAVA_VALORE(Pricedata) / UnitsCount Or UnitsCount > 1 Then
                     TextBox4.Text = TextBox4.Text & vbCrLf & vbCrLf & GetStringToPrint(LUNG_MASSIMA, PrezzoCarico_x & " (x" & UnitsCount & ")") & vbTab & vbTab & (PriceScalata * UnitsCount) & vbTab & "Euro"
                 End If
 
