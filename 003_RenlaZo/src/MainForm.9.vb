@@ -67,7 +67,9 @@ Partial Public Class MainForm
                     End If
                     RIGA = RIGA - 1
                 End While
-                RIGA = RIGA + 1
+                If CStr(cmbSelectedUnit.Items(RIGA)) <> cmbSelectedUnit.Text Then
+                    RIGA = RIGA + 1
+                End If
                 Dim a2 As String = gridCondersersDry.SelectedRows(0).Cells(13).Value
                 a2 = (a2)
 
@@ -267,8 +269,10 @@ Partial Public Class MainForm
 
         Catch ex As Exception
         End Try
-        gridUnitBrine.Rows(0).Selected = True
-        gridUnitBrine_SelectionChanged(Nothing, Nothing)
+        If gridUnitBrine.Rows.Count > 0 Then
+            gridUnitBrine.Rows(0).Selected = True
+            gridUnitBrine_SelectionChanged(Nothing, Nothing)
+        End If
     End Sub
 
 
@@ -627,9 +631,13 @@ Partial Public Class MainForm
 
             RecordVALUE = New OleDb.OleDbCommand("SELECT * FROM Configurazione", ConfDBConnection)
             RecordSet1 = RecordVALUE.ExecuteReader
-            RecordSet1.Read()
+            Try
+                RecordSet1.Read()
 
-            PREZZI___ = RecordSet1("Prezzi")
+                PREZZI___ = RecordSet1("Prezzi")
+            Finally
+                RecordSet1.Close()
+            End Try
 
         Catch ex As Exception
         End Try
@@ -638,7 +646,7 @@ Partial Public Class MainForm
 
     Private Sub SelectLanguages()
         Dim RecordVALUE As OleDb.OleDbCommand
-        Dim RecordSet2 As OleDb.OleDbDataReader
+        Dim RecordSet2 As OleDb.OleDbDataReader = Nothing
 
         'default
         countryLang = "English"
@@ -679,6 +687,8 @@ Partial Public Class MainForm
                 End If
             End If
         Catch ex As Exception
+        Finally
+            If RecordSet2 IsNot Nothing Then RecordSet2.Close()
         End Try
 
         If printLang = "" Then
