@@ -304,7 +304,6 @@ Partial Public Class MainForm
         End Try
 
 
-        cmbDryCondenser_Supply.SelectedIndex() = ris
         Unit_Cooler_Load(Nothing, Nothing)
         Unit_Cooler_Activated(Nothing, Nothing)
         ' InvisibleAllPanels hides pnlAllUnitTypesPanel, so it has to be shown again after this
@@ -367,7 +366,6 @@ Partial Public Class MainForm
         End Try
 
 
-        cmbDryCondenser_Supply.SelectedIndex() = ris
         Unit_Cooler_Load(Nothing, Nothing)
         Unit_Cooler_Activated(Nothing, Nothing)
         InvisibleAllPanels(False)
@@ -425,7 +423,7 @@ Partial Public Class MainForm
         Unit_Cooler_Activated(Nothing, Nothing)
         InvisibleAllPanels(False)
         lblHeaderTitle.Text = Translate(lblUnitCoolers.Tag.ToString, countryLang)
-        lblHeaderTitle.Tag = lblBrineCooler.Tag
+        lblHeaderTitle.Tag = lblUnitCoolers.Tag
         gridUnitBrine.BringToFront()
         pnlAllUnitTypesPanel.Visible = True
         cmbTempIn.DropDownStyle = ComboBoxStyle.DropDown
