@@ -52,6 +52,7 @@ Public Module PrintFunctions
         Dim ok As Boolean = False
 
         Dim passo As Integer = 1
+        Dim fs As FileStream = Nothing
 
         Try
 
@@ -59,7 +60,8 @@ Public Module PrintFunctions
             ' GetTempFileName creates a .tmp file. Appending ".pdf" gives a separate name with an
             ' extension a PDF viewer is associated with.
             Dim nomeFile As String = Path.GetTempFileName() + ".pdf"
-            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, New FileStream(nomeFile, FileMode.Create))
+            fs = New FileStream(nomeFile, FileMode.Create)
+            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, fs)
 
             documento.Open()
             Dim Dcon As PdfContentByte = doc.DirectContent
@@ -225,6 +227,7 @@ Public Module PrintFunctions
                             documento.SetPageSize(reader.GetPageSizeWithRotation(j1))
                             documento.NewPage()
                             page = doc.GetImportedPage(reader, j1)
+                            rotation = reader.GetPageRotation(j1)
 
                             If rotation = 90 Or rotation = -270 Then
                                 Dcon.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(j1).Height)
@@ -334,6 +337,7 @@ Public Module PrintFunctions
             ok = True
 
         Catch ex As Exception
+            If fs IsNot Nothing Then fs.Close()
             MessageBox.Show(ex.ToString())
         End Try
 
@@ -354,12 +358,14 @@ Public Module PrintFunctions
         Dim ok As Boolean = False
 
         Dim passo As Integer = 1
+        Dim fs As FileStream = Nothing
 
         Try
 
             Dim documento As New Document()
             Dim nomeFile As String = Path.GetTempFileName() + ".pdf"
-            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, New FileStream(nomeFile, FileMode.Create))
+            fs = New FileStream(nomeFile, FileMode.Create)
+            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, fs)
 
             documento.Open()
             Dim Dcon As PdfContentByte = doc.DirectContent
@@ -480,6 +486,7 @@ Public Module PrintFunctions
                         documento.SetPageSize(reader.GetPageSizeWithRotation(j1))
                         documento.NewPage()
                         page = doc.GetImportedPage(reader, j1)
+                        rotation = reader.GetPageRotation(j1)
 
                         If rotation = 90 Or rotation = -270 Then
                             Dcon.AddTemplate(page, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(j1).Height)
@@ -572,6 +579,7 @@ Public Module PrintFunctions
             ok = True
 
         Catch ex As Exception
+            If fs IsNot Nothing Then fs.Close()
             MessageBox.Show(ex.ToString())
         End Try
 
@@ -1001,12 +1009,14 @@ Public Module PrintFunctions
     Public Function MakeDimPrint(ByVal headerInformations As AuxDimPrint(), ByVal header As String, ByVal trailer As String, ByVal inputTitle As String, ByVal inputValues As AuxDimPrint(), ByVal outputTile As String, ByVal outputValues As AuxDimPrint(), ByVal totalTitle As String, ByVal totalValue As String) As Boolean
 
         Dim ok As Boolean = False
+        Dim fs As FileStream = Nothing
 
         Try
 
             Dim documento As New Document()
             Dim nomeFile As String = Path.GetTempFileName() + ".pdf"
-            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, New FileStream(nomeFile, FileMode.Create))
+            fs = New FileStream(nomeFile, FileMode.Create)
+            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, fs)
 
             documento.Open()
             Dim cb As PdfContentByte = doc.DirectContent
@@ -1068,7 +1078,7 @@ Public Module PrintFunctions
             Process.Start(nomeFile)
 
         Catch ex As Exception
-
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
         Return ok
@@ -1104,11 +1114,13 @@ Public Module PrintFunctions
     ''' </summary>
     Public Function MakeDimPrint(ByVal headerInformations As AuxDimPrint(), ByVal header As String, ByVal trailer As String, ByVal inputLeft As RichTextBox, ByVal inputRight As RichTextBox, ByVal outputLeft As RichTextBox, ByVal outputRight As RichTextBox) As Boolean
 
+        Dim fs As FileStream = Nothing
         Try
 
             Dim documento As New Document()
             Dim nomeFile As String = Path.GetTempFileName() + ".pdf"
-            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, New FileStream(nomeFile, FileMode.Create))
+            fs = New FileStream(nomeFile, FileMode.Create)
+            Dim doc As PdfWriter = PdfWriter.GetInstance(documento, fs)
 
             documento.Open()
             Dim cb As PdfContentByte = doc.DirectContent
@@ -1181,7 +1193,7 @@ Public Module PrintFunctions
             Process.Start(nomeFile)
 
         Catch ex As Exception
-
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
 
@@ -1210,6 +1222,7 @@ Public Module PrintFunctions
             End If
 
         Next
+        If s <> "" Then arr.Add(s)
 
         For Each s In arr
 
