@@ -33,7 +33,7 @@ Public Class frmLoadingAndUpdate
         ' the configuration step.
         If UpdateProject.Update.AvailableUpdates("GALVENOR", VersionInfo.Password, "Renlazo", VersionInfo.Version, "", GlobalVars.regCtl.GetProxy) Then
             If UpdateProject.Update.DownloadLastVersion("GALVENOR", VersionInfo.Password, "Renlazo", VersionInfo.Version, "", "English", GlobalVars.regCtl.GetProxy) Then
-                Me.Close()
+                Me.Invoke(New MethodInvoker(AddressOf Me.Close))
                 Environment.Exit(0)
             End If
         End If
@@ -71,6 +71,9 @@ Public Class frmLoadingAndUpdate
         If GlobalVars.ActiveVersion <> GlobalVars.VersionType.BelnotorNoPrices And GlobalVars.ActiveVersion <> GlobalVars.VersionType.BelnotorPrices Then
             Dim updateThread As New Threading.Thread(New ThreadStart(AddressOf CheckForUpdates))
             updateThread.Start()
+        Else
+            GetConfiguration()
+            UpdatingThreadRunning = False
         End If
         tmr.Start()
     End Sub
