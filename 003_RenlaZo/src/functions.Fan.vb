@@ -22,18 +22,21 @@ Public Class FanFunctions
             ' lowest V_SIGLA.
             Dim cmd As New System.Data.OleDb.OleDbCommand("SELECT * FROM FAN ORDER BY V_SIGLA", Database.GetSingleDBConnection(dataType))
             Dim reader As System.Data.OleDb.OleDbDataReader = cmd.ExecuteReader
-            While reader.Read
-                If dataType = Definitions.DATA_TYPE.DRY Then
-                    listDryFans.Add(New Fan(reader))
-                ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
-                    listCondensersFans.Add(New Fan(reader))
-                End If
-            End While
-            reader.Close()
+            Try
+                While reader.Read
+                    If dataType = Definitions.DATA_TYPE.DRY Then
+                        listDryFans.Add(New Fan(reader))
+                    ElseIf dataType = Definitions.DATA_TYPE.CONDENSER Then
+                        listCondensersFans.Add(New Fan(reader))
+                    End If
+                End While
+            Finally
+                reader.Close()
+            End Try
             reader = Nothing
             cmd = Nothing
         Catch ex As Exception
-
+            System.Diagnostics.Trace.TraceError("FanFunctions.Init failed for " & dataType.ToString() & ": " & ex.ToString())
         End Try
     End Sub
 
