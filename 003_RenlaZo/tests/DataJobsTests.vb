@@ -85,6 +85,23 @@ Public Class DataJobsTests
         Assert.Empty(Codes(results))
     End Sub
 
+    ''' <summary>
+    ''' A coil whose OBSOLETO is empty counts as current: it is listed with the others (J6).
+    ''' </summary>
+    <Fact>
+    Public Sub J6_CoilWithoutObsoleteMarkIsListed()
+        ' The list holds the cached coils: the one read from row 2 loses its mark.
+        Dim coil As Coil = CoilFunctions.GetList(Definitions.DATA_TYPE.UNIT, MainForm.OBSOLETI_MODE.ALL, False).Single(Function(c) c.ID = 2)
+        coil.OBSOLETO = Nothing
+        Try
+            Click("picUnitCoolers")
+            Click("picGo")
+            Assert.Equal({"CCEM44502A24-4T-D", "CCEN44503A28-4T-D"}, Codes(Grid("gridUnitBrine")))
+        Finally
+            coil.OBSOLETO = "N"
+        End Try
+    End Sub
+
     <Fact>
     Public Sub J8_CondenserSelection()
         Click("picCondensers")

@@ -25,7 +25,8 @@ Public Class J14_PdfPrintTests
     End Sub
 
     ''' <summary>
-    ''' A cold-room result prints through MakeDimPrint: its rows, or its editable texts.
+    ''' A cold-room result prints through MakeDimPrint: its rows, or its editable texts, down to a
+    ''' last line the user adds without a line break.
     ''' </summary>
     <Theory>
     <InlineData(False)>
@@ -35,8 +36,10 @@ Public Class J14_PdfPrintTests
         Dim result As New DimResult
         result.SetValues("Apples", -1, 3.6, 280, 1.9, 0.01, 1000, 20, 85, 2, 90, 24, 2, 5, 4, 3, 0.1, 0.03,
                          10, 1, 20, 300, 30, 28, 5, 0, 0, 5, 3, 0.5, 60, 20, 18, 16, 1.2, 0.2, 0.3, 7.5, "English")
+        If modPrint Then result.txtOutputRight.Text &= "Door heaters: 2"
 
         Dim text As String = PrintAndRead(result, "Orchard Co")
+        If modPrint Then Assert.Contains("(Door heaters: 2)Tj", text)
 
         Assert.Contains("(" & result.lblTotalPower.Text & ")Tj", text)
         Assert.Contains("(Orchard Co)Tj", text)

@@ -46,6 +46,7 @@ Public Class NativeJobsTests
         Assert.NotNull(shown)
         Assert.StartsWith(CStr(models.Rows(1).Cells(3).Value).Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator) & " (", Field(Of Label)(shown, "lblCapacity2").Text)
         Assert.Equal(CStr(models.Rows(1).Cells(6).Value), Field(Of Label)(shown, "lblPressureDrop").Text)
+        Assert.Equal("Capacity (kW)", Field(Of Label)(shown, "lblCondCapacity").Text)
         form.Close()
     End Sub
 
@@ -69,6 +70,18 @@ Public Class NativeJobsTests
         Field(Of TextBox)(form, "txtTempOut").Text = Field(Of TextBox)(form, "txtTemp").Text
         Go(form)
         Assert.Equal(0, Field(Of DataGridView)(form, "gridUnitBrine").Rows.Count)
+        form.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A glycol inlet not above the air inlet stops the dry cooler search with the dry cooler's
+    ''' message (J9).
+    ''' </summary>
+    <Fact>
+    Public Sub DryCoolerGlycolNotAboveAirStopsTheSearch()
+        Dim form As MainForm = Family("picDryCooler")
+        Field(Of TextBox)(form, "txtTemp").Text = Field(Of TextBox)(form, "txtTempAirIn").Text
+        Assert.Equal({"Attention Temp.AIR > Temp.IN Glycol"}, Go(form))
         form.Close()
     End Sub
 
