@@ -1666,7 +1666,8 @@ Partial Public Class MainForm
                 End If
 
                 ' A total line is added when options, fins or the no-fans deduction change the
-                ' per-unit price, or when there are several units. For example, a per-unit price of 3000 × 3 units = 9000.
+                ' per-unit price, or when there are several units. For example, a per-unit
+                ' price of 3000 × 3 units = 9000.
                 If PriceScalata <> RICAVA_VALORE(Pricedata) / UnitsCount Or UnitsCount > 1 Then
                     TextBox4.Text = TextBox4.Text & vbCrLf & vbCrLf & GetStringToPrint(LUNG_MASSIMA, PrezzoCarico_x & " (x" & UnitsCount & ")") & vbTab & vbTab & (PriceScalata * UnitsCount) & vbTab & "Euro"
                 End If
