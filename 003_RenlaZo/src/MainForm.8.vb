@@ -283,6 +283,10 @@ Partial Public Class MainForm
          Try
             calc_heating(NCIRC_, selectedItem, selectedFan, code, filterMinCapacity, filterMaxCapacity, convertedCapacity)
          Catch ex As Exception
+            ' An input that does not convert (flow, outlet temperature, altitude) fails the run, as
+            ' an engine failure does.
+            convertedCapacity = -1
+            REcalcOk = False
          End Try
          ' A circuit count typed by the user is used as is: one engine run and no search.
          If con_NCIRC Then
@@ -485,6 +489,8 @@ Partial Public Class MainForm
          Try
             calc_cooling(code, NCIRC_, airFlowRate, maxTubes, nRows, tubesForRank, recalcCode, filterMinCapacity, filterMaxCapacity, convertedCapacity)
          Catch ex As Exception
+            convertedCapacity = -1
+            REcalcOk = False
          End Try
          ' A circuit count typed by the user is used as is: one engine run and no search.
          If con_NCIRC Then Exit Do

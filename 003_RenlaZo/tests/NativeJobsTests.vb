@@ -74,6 +74,22 @@ Public Class NativeJobsTests
     End Sub
 
     ''' <summary>
+    ''' An altitude cleared after a search fails each model's rating, so no model is listed with the
+    ''' capacity and pressure drop left from the search before (J7, J9).
+    ''' </summary>
+    <Theory>
+    <InlineData("picBrineCooler", "gridUnitBrine")>
+    <InlineData("picDryCooler", "gridCondersersDry")>
+    Public Sub BlankAltitudeListsNoModel(ByVal picture As String, ByVal grid As String)
+        Dim form As MainForm = Family(picture)
+        Assert.Empty(Go(form))
+        Field(Of TextBox)(form, "txtASL").Text = ""
+        Go(form)
+        Assert.Equal(0, Field(Of DataGridView)(form, grid).Rows.Count)
+        form.Close()
+    End Sub
+
+    ''' <summary>
     ''' A glycol inlet not above the air inlet stops the dry cooler search with the dry cooler's
     ''' message (J9).
     ''' </summary>
